@@ -8,7 +8,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Save01 As String
-    Private save_() As String
+    Private save_(29) As String
     Private DateTimeStrZ03 As Date
     Private DateTimeStrZ04 As Date
     Private DateTimeStrZ05 As Date

@@ -11,7 +11,7 @@ Partial Public Class Form1
     ''' Runs the licence and trial checks before any form set-up, because a failed trial check
     ''' closes the form before Form1Load and LoadingA run.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' SAVEINI has to be set before the checks below run.
         SAVEINI = Application.StartupPath & "\Setting.ini"
         Call PassWordCheck()
@@ -82,6 +82,13 @@ L0:     '---------------------
             Me.Close()
             Exit Sub
         End If
+    End Sub
+    ''' <summary>
+    ''' When Form1_Load closes the form (no licence), Mono still goes on to create its controls;
+    ''' a disposed form skips that, so the start ends without an exception.
+    ''' </summary>
+    Protected Overrides Sub OnCreateControl()
+        If Not IsDisposed Then MyBase.OnCreateControl()
     End Sub
     Private Sub ToolTipSetUp001()
         ToolTip1.SetToolTip(TextBox001, " 0 m 以上")
@@ -292,7 +299,7 @@ L0:     '---------------------
             SR.Close()
         End If
     End Sub
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click, MenuItem3.Click
         ' Preset only sets WriteError to True. Each caller clears it after asking the user.
         Call Preset()
         If WriteError Then
@@ -368,7 +375,7 @@ L0:     'End If
     End Sub
 
 
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click, MenuItem4.Click
 
         ' And binds tighter than Or here, so this test passes when any one of its three And-groups
         ' holds.

@@ -15,7 +15,7 @@ Partial Public Class Form1
     Private WriteError As Boolean
     Private CheckError As Boolean
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click, MenuItem5.Click
         '保存
         If D > 0 And A > 0 Or _
            A = 0 And U > 0 And Q > 0 Or Q < 1 And K <= 20 And K >= 3 And R33 > 0 Then
@@ -51,7 +51,7 @@ Partial Public Class Form1
         Call SaveNew()
     End Sub
 
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click, MenuItem6.Click
         '終了
         Me.Close()
     End Sub
@@ -409,7 +409,7 @@ Partial Public Class Form1
         '------------------------------------------------------------------------------------
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         '計算実行
         Call CulCheck()
         If CheckError = True Then
@@ -423,7 +423,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click, MenuItem10.Click
         '印刷
         If D > 0 And A > 0 Or _
            A = 0 And U > 0 And Q > 0 Or Q < 1 And K <= 20 And K >= 3 And R33 > 0 Then

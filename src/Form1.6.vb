@@ -76,7 +76,7 @@ Partial Public Class Form1
 #End Region
 
 #Region "計算処理：確認"
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, MenuItem11.Click
         Preset()
         If WriteError = True Then
             Dim msg1(1) As String
@@ -174,7 +174,7 @@ Partial Public Class Form1
         ToolTipSetUp001()
         ToolTipSetUp002()
     End Sub
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ' On Cancel the current inputs and results are kept and nothing is cleared.
         Preset()
         If WriteError = True Then
@@ -197,7 +197,7 @@ Partial Public Class Form1
 #End Region
 
 #Region "計算処理：設計計算書・設計検討書"
-    Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click
+    Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click, Button5.Click
         ' And binds tighter than Or, so this guard passes when any one of three groups holds. D =
         ' 2 with A = 1 passes whatever U, Q, K and R33 are. VB And/Or do not short-circuit, so
         ' every comparison is evaluated.
@@ -238,7 +238,7 @@ Partial Public Class Form1
 #End Region
 
 #Region "計算処理：図面"
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click, MenuItem2.Click
         ' This is the same three-way guard as the report menu; it stops the drawing from opening
         ' before a calculation.
         If D > 0 And A > 0 Or
@@ -283,7 +283,7 @@ Partial Public Class Form1
     ''' The formula reference needs no calculated values, so it opens without the guard or change
     ''' check.
     ''' </summary>
-    Private Sub MenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem21.Click
+    Private Sub MenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem21.Click, Button6.Click
         Dim Form7 As New Form7
         Form7.ShowDialog()
     End Sub

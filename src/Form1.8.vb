@@ -81,7 +81,7 @@ Partial Public Class Form1
         T.ShowDialog()
         T.MenuItem9.PerformClick()
     End Sub
-    Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click
+    Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click, Button12.Click
         Dim dtm() As String
         Dim xlApp_ As Application
         Dim xlBook_ As Workbook
@@ -147,7 +147,7 @@ Partial Public Class Form1
         On Error GoTo 0
     End Sub
 
-    Private Sub DataGrid1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DataGrid1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid1.Click
         ' CurrentRowIndex is zero-based, so row index 0 is shown as division point 1.
         ToolTip1.SetToolTip(DataGrid1, "出力結果ですので、変更できません。" + vbCrLf + "ダブルクリックで分割点 " + CStr(DataGrid1.CurrentRowIndex + 1) + " をグラフィックで表示します。")
     End Sub

@@ -161,7 +161,7 @@ Partial Public Class Form1
 
     Dim Form9True As Boolean
 
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Call SaveN() '//自動保存
 
         Call StatusBerChange()
@@ -275,7 +275,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Form1_Closing(ByVal sender As Object, _
-                               ByVal e As System.ComponentModel.CancelEventArgs)
+                               ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' On this path the close goes ahead with no prompt and no save, because e.Cancel is left
         ' False.
         If ErrorNo000 = True Then
@@ -314,50 +314,50 @@ Partial Public Class Form1
 
 #Region "1. 焦点離脱時 TextBox001-011. Format(##0.##0) ---------------"
     Private Sub TextBox001_Leave(ByVal sender As Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) Handles TextBox001.Leave
         ' Val reads only the leading number and returns 0 for empty or non-numeric text. For
         ' example, "1-2" becomes 1 and "-" becomes 0. Pasted text is normalised here too, since
         ' KeyPress does not filter it.
         TextBox001.Text = Format(Val(TextBox001.Text), "##0.##0")
     End Sub
     Private Sub TextBox002_Leave(ByVal sender As Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) Handles TextBox002.Leave
         TextBox002.Text = Format(Val(TextBox002.Text), "##0.##0")
     End Sub
     Private Sub TextBox003_Leave(ByVal sender As Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) Handles TextBox003.Leave
         TextBox003.Text = Format(Val(TextBox003.Text), "##0.##0")
     End Sub
     Private Sub TextBox004_Leave(ByVal sender As Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) Handles TextBox004.Leave
         TextBox004.Text = Format(Val(TextBox004.Text), "##0.##0")
     End Sub
     Private Sub TextBox005_Leave(ByVal sender As Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) Handles TextBox005.Leave
         TextBox005.Text = Format(Val(TextBox005.Text), "##0.##0")
     End Sub
     Private Sub TextBox006_Leave(ByVal sender As Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) Handles TextBox006.Leave
         TextBox006.Text = Format(Val(TextBox006.Text), "##0.##0")
     End Sub
     Private Sub TextBox007_Leave(ByVal sender As Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) Handles TextBox007.Leave
         TextBox007.Text = Format(Val(TextBox007.Text), "##0.##0")
     End Sub
     Private Sub TextBox008_Leave(ByVal sender As Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) Handles TextBox008.Leave
         TextBox008.Text = Format(Val(TextBox008.Text), "##0.##0")
     End Sub
     Private Sub TextBox009_Leave(ByVal sender As Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) Handles TextBox009.Leave
         TextBox009.Text = Format(Val(TextBox009.Text), "##0.##0")
     End Sub
     Private Sub TextBox010_Leave(ByVal sender As Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) Handles TextBox010.Leave
         TextBox010.Text = Format(Val(TextBox010.Text), "##0.##0")
     End Sub
     Private Sub TextBox011_Leave(ByVal sender As Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) Handles TextBox011.Leave
         TextBox011.Text = Format(Val(TextBox011.Text), "##0.##0")
     End Sub
 #End Region
@@ -377,112 +377,112 @@ Partial Public Class Form1
         End Select
     End Sub
     Private Sub TextBox001_KeyPress(ByVal sender As Object, _
-                                    ByVal e As KeyPressEventArgs)
+                                    ByVal e As KeyPressEventArgs) Handles TextBox001.KeyPress
         Call KeyPressOnText(e)
     End Sub
     Private Sub TextBox002_KeyPress(ByVal sender As Object, _
-                                    ByVal e As KeyPressEventArgs)
+                                    ByVal e As KeyPressEventArgs) Handles TextBox002.KeyPress
         Call KeyPressOnText(e)
     End Sub
     Private Sub TextBox003_KeyPress(ByVal sender As Object, _
-                                    ByVal e As KeyPressEventArgs)
+                                    ByVal e As KeyPressEventArgs) Handles TextBox003.KeyPress
         Call KeyPressOnText(e)
     End Sub
     Private Sub TextBox004_KeyPress(ByVal sender As Object, _
-                                    ByVal e As KeyPressEventArgs)
+                                    ByVal e As KeyPressEventArgs) Handles TextBox004.KeyPress
         Call KeyPressOnText(e)
     End Sub
     Private Sub TextBox005_KeyPress(ByVal sender As Object, _
-                                    ByVal e As KeyPressEventArgs)
+                                    ByVal e As KeyPressEventArgs) Handles TextBox005.KeyPress
         Call KeyPressOnText(e)
     End Sub
     Private Sub TextBox006_KeyPress(ByVal sender As Object, _
-                                    ByVal e As KeyPressEventArgs)
+                                    ByVal e As KeyPressEventArgs) Handles TextBox006.KeyPress
         Call KeyPressOnText(e)
     End Sub
     Private Sub TextBox007_KeyPress(ByVal sender As Object, _
-                                    ByVal e As KeyPressEventArgs)
+                                    ByVal e As KeyPressEventArgs) Handles TextBox007.KeyPress
         Call KeyPressOnText(e)
     End Sub
     Private Sub TextBox008_KeyPress(ByVal sender As Object, _
-                                    ByVal e As KeyPressEventArgs)
+                                    ByVal e As KeyPressEventArgs) Handles TextBox008.KeyPress
         Call KeyPressOnText(e)
     End Sub
     Private Sub TextBox009_KeyPress(ByVal sender As Object, _
-                                    ByVal e As KeyPressEventArgs)
+                                    ByVal e As KeyPressEventArgs) Handles TextBox009.KeyPress
         Call KeyPressOnText(e)
     End Sub
     Private Sub TextBox010_KeyPress(ByVal sender As Object, _
-                                    ByVal e As KeyPressEventArgs)
+                                    ByVal e As KeyPressEventArgs) Handles TextBox010.KeyPress
         Call KeyPressOnText(e)
     End Sub
     Private Sub TextBox011_KeyPress(ByVal sender As Object, _
-                                    ByVal e As KeyPressEventArgs)
+                                    ByVal e As KeyPressEventArgs) Handles TextBox011.KeyPress
         Call KeyPressOnText(e)
     End Sub
 #End Region
 #Region "3. Enter,↑↓キー --------------------------------------"
     Private Sub TextBox001_KeyDown(ByVal sender As Object, _
-                              ByVal e As System.Windows.Forms.KeyEventArgs)
+                              ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox001.KeyDown
         If e.KeyCode = Keys.Down Then TextBox002.Focus()
         If e.KeyCode = Keys.Enter Then TextBox002.Focus()
     End Sub
     Private Sub TextBox002_KeyDown(ByVal sender As Object, _
-                              ByVal e As System.Windows.Forms.KeyEventArgs)
+                              ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox002.KeyDown
         If e.KeyCode = Keys.Down Then TextBox003.Focus()
         If e.KeyCode = Keys.Up Then TextBox001.Focus()
         If e.KeyCode = Keys.Enter Then TextBox003.Focus()
     End Sub
     Private Sub TextBox003_KeyDown(ByVal sender As Object, _
-                              ByVal e As System.Windows.Forms.KeyEventArgs)
+                              ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox003.KeyDown
         If e.KeyCode = Keys.Down Then TextBox004.Focus()
         If e.KeyCode = Keys.Up Then TextBox002.Focus()
         If e.KeyCode = Keys.Enter Then TextBox004.Focus()
     End Sub
     Private Sub TextBox004_KeyDown(ByVal sender As Object, _
-                              ByVal e As System.Windows.Forms.KeyEventArgs)
+                              ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox004.KeyDown
         If e.KeyCode = Keys.Down Then TextBox005.Focus()
         If e.KeyCode = Keys.Up Then TextBox003.Focus()
         If e.KeyCode = Keys.Enter Then TextBox005.Focus()
     End Sub
     Private Sub TextBox005_KeyDown(ByVal sender As Object, _
-                              ByVal e As System.Windows.Forms.KeyEventArgs)
+                              ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox005.KeyDown
         If e.KeyCode = Keys.Down Then TextBox006.Focus()
         If e.KeyCode = Keys.Up Then TextBox004.Focus()
         If e.KeyCode = Keys.Enter Then TextBox006.Focus()
     End Sub
     Private Sub TextBox006_KeyDown(ByVal sender As Object, _
-                              ByVal e As System.Windows.Forms.KeyEventArgs)
+                              ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox006.KeyDown
         If e.KeyCode = Keys.Down Then TextBox007.Focus()
         If e.KeyCode = Keys.Up Then TextBox005.Focus()
         If e.KeyCode = Keys.Enter Then TextBox007.Focus()
     End Sub
     Private Sub TextBox007_KeyDown(ByVal sender As Object, _
-                              ByVal e As System.Windows.Forms.KeyEventArgs)
+                              ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox007.KeyDown
         If e.KeyCode = Keys.Down Then TextBox008.Focus()
         If e.KeyCode = Keys.Up Then TextBox006.Focus()
         If e.KeyCode = Keys.Enter Then TextBox008.Focus()
     End Sub
     Private Sub TextBox008_KeyDown(ByVal sender As Object, _
-                              ByVal e As System.Windows.Forms.KeyEventArgs)
+                              ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox008.KeyDown
         If e.KeyCode = Keys.Down Then TextBox009.Focus()
         If e.KeyCode = Keys.Up Then TextBox007.Focus()
         If e.KeyCode = Keys.Enter Then TextBox009.Focus()
     End Sub
     Private Sub TextBox009_KeyDown(ByVal sender As Object, _
-                              ByVal e As System.Windows.Forms.KeyEventArgs)
+                              ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox009.KeyDown
         If e.KeyCode = Keys.Down Then TextBox010.Focus()
         If e.KeyCode = Keys.Up Then TextBox008.Focus()
         If e.KeyCode = Keys.Enter Then TextBox010.Focus()
     End Sub
     Private Sub TextBox010_KeyDown(ByVal sender As Object, _
-                              ByVal e As System.Windows.Forms.KeyEventArgs)
+                              ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox010.KeyDown
         If e.KeyCode = Keys.Down Then TextBox011.Focus()
         If e.KeyCode = Keys.Up Then TextBox009.Focus()
         If e.KeyCode = Keys.Enter Then TextBox011.Focus()
     End Sub
     Private Sub TextBox011_KeyDown(ByVal sender As Object, _
-                              ByVal e As System.Windows.Forms.KeyEventArgs)
+                              ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox011.KeyDown
         If e.KeyCode = Keys.Up Then TextBox010.Focus()
         ' The last box moves on to Button1. The first box has no Up target.
         If e.KeyCode = Keys.Down Then Button1.Focus()

@@ -9,7 +9,13 @@ Partial Public Class Form4
 #End Region
 #Region "Graphic"
 #Region "スケーリング"
-
+    ''' <summary>
+    ''' Resets the transform and applies the checked view scale, so each drawing step starts from it.
+    ''' </summary>
+    Private Sub ScaleTrans(ByVal G As Graphics)
+        G.ResetTransform()
+        G.ScaleTransform(XSCALEX, YSCALEY)
+    End Sub
 #End Region
 
 #Region "クリップボード処理"
