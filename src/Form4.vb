@@ -20,6 +20,10 @@ Partial Public Class Form4
         InitializeComponent()
 
         'InitializeComponent() 呼び出しの後で初期化処理を追加してください
+        ' The view starts at 100 % (checked in the designer code); the picture box may be resized,
+        ' and so redrawn, before Form4_Load runs.
+        XSCALEX = 1
+        YSCALEY = 1
 
     End Sub
 
@@ -233,6 +237,7 @@ Partial Public Class Form4
         'MenuItemS100
         '
         Me.MenuItemS100.Index = 4
+        Me.MenuItemS100.Checked = True
         Me.MenuItemS100.RadioCheck = True
         Me.MenuItemS100.Text = "100%"
         '
