@@ -42,6 +42,27 @@ Friend Module Behind
                End Function
     End Function
 
+    ''' <summary>A step that types Path into an open or save file dialog and presses its Open/Save button.</summary>
+    Function FileAs(ByVal Path As String) As Func(Of Form, Boolean)
+        Return Function(F)
+                   If F.GetType().Name <> "DialogForm" Then Return False
+                   Dim Flags = BindingFlags.NonPublic Or BindingFlags.Instance
+                   Dim Dialog As Object = F.GetType().GetField("owner", Flags).GetValue(F)
+                   CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Dialog), ComboBox).Text = Path
+                   CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Dialog), Button).PerformClick()
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Lets the message loop run (timers tick) for the given time.</summary>
+    Sub Pump(ByVal Milliseconds As Integer)
+        Dim Until As Date = Now.AddMilliseconds(Milliseconds)
+        Do While Now < Until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
     Private Function IsBox(ByVal F As Form) As Boolean
         Return F.GetType().Name = "MessageBoxForm"
     End Function
@@ -105,7 +126,7 @@ Friend Module Behind
         Answer()
         If TypeOf F Is Form1 Then Run(F, "Clear")
         ErrorNo000 = True
-        F.Close()
+        If Not F.IsDisposed Then F.Close()
         F.Dispose()
         ErrorNo000 = False
     End Sub
