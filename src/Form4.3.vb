@@ -373,7 +373,7 @@ Partial Public Class Form4
         ' none, no dialog is shown and only the redraw below runs.
         SendToClipBoard()
         Dim AND1 As Integer
-        If Clipboard.GetDataObject.GetDataPresent(DataFormats.Bitmap) Then
+        If Clipboard.ContainsData(DataFormats.Bitmap) Then
             PictureBox1.Image = Clipboard.GetDataObject.GetData(System.Windows.Forms.DataFormats.Bitmap)
             PictureBox1.Refresh()
             Dim SFD As New SaveFileDialog
@@ -408,12 +408,13 @@ Partial Public Class Form4
                         PictureBox1.Image.Save(SFD.FileName, System.Drawing.Imaging.ImageFormat.Png)
                 End Select
             End If
+            ' Releases the captured picture; without one only the redraw below runs.
+            PictureBox1.Image.Dispose()
         End If
         ' Gives PictureBox1 back its background before redrawing over it.
         PictureBox1.Image = PictureBox1.BackgroundImage
         PictureBox1.Refresh()
         GraphicRedraw()
-        PictureBox1.Image.Dispose()
     End Sub
     Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
         SaveFromClipBoard()
@@ -425,7 +426,7 @@ Partial Public Class Form4
         ' The ExcelDefault path expects Excel to be running with an active workbook, because no
         ' error handling is active here. It pastes at B23, clears the flag and closes this form.
         If ExcelDefault Then
-            If Clipboard.GetDataObject.GetDataPresent(DataFormats.Bitmap) Then
+            If Clipboard.ContainsData(DataFormats.Bitmap) Then
                 With CType(GetObject(, "excel.application"), excel.Application).ActiveWorkbook.ActiveSheet
                     .Paste(.Cells(23, 2))
                 End With
@@ -433,7 +434,7 @@ Partial Public Class Form4
             ExcelDefault = False
             Me.Close()
         Else
-            If Clipboard.GetDataObject.GetDataPresent(DataFormats.Bitmap) Then
+            If Clipboard.ContainsData(DataFormats.Bitmap) Then
                 ' From here on, errors do not stop execution. Each Err.Number test chooses a
                 ' fallback instead.
                 On Error Resume Next '実行中のExcelが無い場合次を実行
