@@ -105,6 +105,9 @@ Partial Public Class Form1
         Dim I As Integer
         Dim DataRow As DataRow
         Dim strSum1, strSum2, strSum3, strSum4 As String
+        ' The grid is bound again after the rows are in: a grid bound while its first row is added
+        ' loses its current row under Mono, and no later row can be chosen.
+        DataGrid1.DataSource = Nothing
         For I = 0 To 50
             DataRow = DataTable.NewRow
             DataRow("分割点") = I + 1
@@ -118,6 +121,7 @@ Partial Public Class Form1
             DataRow("Y(m)") = strSum4
             DataTable.Rows.Add(DataRow)
         Next I
+        DataGrid1.DataSource = DataTable
         'DataGridの最も左上のデータを表示
         DataGrid1.CurrentRowIndex = 0
         ToolTip1.SetToolTip(DataGrid1, "出力結果ですので、変更できません。" & vbCrLf & _
