@@ -488,6 +488,9 @@ Partial Public Class Form1
                         MsgBox(str171(1), MsgBoxStyle.Exclamation, "注意")
                     Else
                         Loading()
+                        ' Loading's Clear() empties the file name, so the file just read is made
+                        ' the current one again.
+                        SavefileName001 = rahu2(11)
                     End If
                 End If
                 If rahu2(4) = "True" Then
