@@ -425,7 +425,7 @@ Partial Public Class Form4
         ' The ExcelDefault path expects Excel to be running with an active workbook, because no
         ' error handling is active here. It pastes at B23, clears the flag and closes this form.
         If ExcelDefault Then
-            If Clipboard.GetDataObject.GetDataPresent(DataFormats.Bitmap) Then
+            If Clipboard.GetDataObject?.GetDataPresent(DataFormats.Bitmap) Then
                 With CType(GetObject(, "excel.application"), excel.Application).ActiveWorkbook.ActiveSheet
                     .Paste(.Cells(23, 2))
                 End With
@@ -433,7 +433,7 @@ Partial Public Class Form4
             ExcelDefault = False
             Me.Close()
         Else
-            If Clipboard.GetDataObject.GetDataPresent(DataFormats.Bitmap) Then
+            If Clipboard.GetDataObject?.GetDataPresent(DataFormats.Bitmap) Then
                 ' From here on, errors do not stop execution. Each Err.Number test chooses a
                 ' fallback instead.
                 On Error Resume Next '実行中のExcelが無い場合次を実行
