@@ -97,7 +97,8 @@ Namespace Microsoft.Office.Interop.Excel
         Public ReadOnly Property Name As String
         Public ReadOnly Values As New Dictionary(Of Long, Object)
         Public ReadOnly Formats As New Dictionary(Of Long, Range)
-        Public ReadOnly ColumnWidths As New Dictionary(Of Integer, Object)
+        ''' <summary>Every range and column the program has asked for, with what it set on them.</summary>
+        Public ReadOnly Ranges As New List(Of Range)
         Public ReadOnly Pictures As New List(Of KeyValuePair(Of Range, Object))
         Public Property ProtectedWith As String
         Public Property ProtectContents As Boolean
@@ -117,18 +118,17 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property Range(ByVal Cell1 As Object, Optional ByVal Cell2 As Object = Nothing) As Range
+        Public ReadOnly Property Range(ByVal Cell1 As Object) As Range
             Get
-                Dim R As Range = Excel.Range.Parse(Me, CStr(Cell1))
-                If Cell2 IsNot Nothing Then R = Excel.Range.Parse(Me, CStr(Cell1) & ":" & CStr(Cell2))
-                Return R
+                Ranges.Add(Excel.Range.Parse(Me, CStr(Cell1)))
+                Return Ranges(Ranges.Count - 1)
             End Get
         End Property
 
         Public ReadOnly Property Columns(ByVal ColumnIndex As Object) As Range
             Get
-                Dim R As Range = Excel.Range.Parse(Me, CStr(ColumnIndex).Split(":"c)(0) & "1:" & CStr(ColumnIndex).Split(":"c)(1) & "1048576")
-                Return R
+                Ranges.Add(Excel.Range.Parse(Me, CStr(ColumnIndex).Split(":"c)(0) & "1:" & CStr(ColumnIndex).Split(":"c)(1) & "1048576"))
+                Return Ranges(Ranges.Count - 1)
             End Get
         End Property
 
@@ -142,14 +142,20 @@ Namespace Microsoft.Office.Interop.Excel
             Pictures.Add(New KeyValuePair(Of Range, Object)(CType(Destination, Range), System.Windows.Forms.Clipboard.GetImage()))
         End Sub
 
-        ''' <summary>The text Excel shows in a cell: a number in its number format, text as it is.</summary>
+        ''' <summary>
+        ''' The text Excel shows in a cell: a number in the number format of the cell, or else of the
+        ''' last range holding it; text as it is.
+        ''' </summary>
         Public Function Text(ByVal row As Integer, ByVal col As Integer) As String
             Dim V As Object = Nothing
             If Not Values.TryGetValue(Key(row, col), V) OrElse V Is Nothing Then Return ""
+            Dim NF As Object = Nothing
             Dim F As Range = Nothing
-            If Not TypeOf V Is String AndAlso IsNumeric(V) AndAlso Formats.TryGetValue(Key(row, col), F) AndAlso F.NumberFormat IsNot Nothing Then
-                Return Format(V, CStr(F.NumberFormat))
-            End If
+            For Each R As Range In Ranges
+                If R.NumberFormat IsNot Nothing AndAlso row >= R.Row AndAlso row <= R.LastRow AndAlso col >= R.Column AndAlso col <= R.LastColumn Then NF = R.NumberFormat
+            Next
+            If Formats.TryGetValue(Key(row, col), F) AndAlso F.NumberFormat IsNot Nothing Then NF = F.NumberFormat
+            If Not TypeOf V Is String AndAlso NF IsNot Nothing Then Return Format(V, CStr(NF))
             Return CStr(V)
         End Function
 
@@ -234,6 +240,8 @@ Namespace Microsoft.Office.Interop.Excel
                 Return V
             End Get
             Set(ByVal value As Object)
+                ' Like Excel, text that reads as a number is kept as a number.
+                If TypeOf value Is String AndAlso IsNumeric(value) Then value = CDbl(value)
                 For R As Integer = Row To LastRow
                     For C As Integer = Column To LastColumn
                         Worksheet.Values(Worksheet.Key(R, C)) = value
