@@ -37,10 +37,10 @@ Partial Public Class Form1
         XS.Cells(8, 4) = TextBox006.Text
         XS.Cells(8, 5) = "度"
         XS.Cells(9, 2) = "分割数（２０≧K≧　３）"
-        XS.Cells(9, 3) = "： q ="
+        XS.Cells(9, 3) = "： K ="
         XS.Cells(9, 4) = TextBox007.Text
         XS.Cells(10, 2) = "地表面上載荷重（等分布）"
-        XS.Cells(10, 3) = "： K ="
+        XS.Cells(10, 3) = "： q ="
         XS.Cells(10, 4) = TextBox008.Text
         XS.Cells(10, 5) = "kN/㎡"
         XS.Cells(11, 2) = "壁より上載荷重始点までの距離"
