@@ -533,7 +533,7 @@ Public Class Form9
 
         ' CreateSubKey opens the key if it already exists and creates it otherwise, so registering
         ' again overwrites the same "Key" value.
-        Dim Keys As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Talvenor\Rasen")
+        Dim Keys As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\SampleVendor\Rasen")
 
         ' With 3804 digits this is 3804 / 2 - 1 = 1901, so bytes 0 to 1901 are filled. The rest of
         ' the 2001-byte array stays zero and is stored as well.
