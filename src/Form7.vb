@@ -100,7 +100,7 @@ Public Class Form7
         Me.Text01_(9) = A000 & "の入力" + vbCrLf + vbCrLf + "[" & A010 & "]" + vbCrLf + "を入力してください。" + vbCrLf + vbCrLf + _
                         "上載荷重終点までの距離は、" + vbCrLf + "入力の必要はありませんが" + vbCrLf + "地表面上載荷重を入力した場合" + vbCrLf + "必ず入力してください。" + vbCrLf
         'R[3] を設定
-        Me.Text01_(10) = A000 & "の入力" + vbCrLf + vbCrLf + "[" & A010 & "]" + vbCrLf + "を入力してください。" + vbCrLf + vbCrLf + _
+        Me.Text01_(10) = A000 & "の入力" + vbCrLf + vbCrLf + "[" & A011 & "]" + vbCrLf + "を入力してください。" + vbCrLf + vbCrLf + _
                          "増分値は 0 以上です。" + vbCrLf + "必ず入力してください。" + vbCrLf
 
         '終了
