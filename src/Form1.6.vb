@@ -286,6 +286,7 @@ Partial Public Class Form1
     Private Sub MenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem21.Click, Button6.Click
         Dim Form7 As New Form7
         Form7.ShowDialog()
+        Form7.Dispose()
     End Sub
 #End Region
 

@@ -195,11 +195,13 @@ Partial Public Class Form1
         Dim T As New Form8
         MForm8TabControl1SelectedIndex2 = True
         T.ShowDialog()
+        T.Dispose()
     End Sub
 
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
         Dim T As New Form8
         T.ShowDialog()
+        T.Dispose()
     End Sub
 
     Private Sub SaveN()

@@ -258,6 +258,7 @@ Public Class Form8
         Timer1.Enabled = True
 
         MForm9.ShowDialog()
+        MForm9.Dispose()
 
     End Sub
 
