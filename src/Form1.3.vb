@@ -488,6 +488,9 @@ Partial Public Class Form1
                         MsgBox(str171(1), MsgBoxStyle.Exclamation, "注意")
                     Else
                         Loading()
+                        ' Loading runs Clear, which also empties the file name; the loaded file
+                        ' stays the current one.
+                        SavefileName001 = rahu2(11)
                     End If
                 End If
                 If rahu2(4) = "True" Then
