@@ -72,11 +72,16 @@ Public Class HelperFormsTests
 
     <Fact>
     Sub SettingsAreWrittenAndHonouredAtTheNextStart()
-        Dim F As Form1 = OpenForm1()
+        Dim F As Form1 = Calculated()
         Dim F2 As Form1 = Nothing
+        Dim LastData As String = Path.Combine(Application.StartupPath, "LastData.txt")
         Dim Tab As Integer = -1
         Dim HelperShown As Boolean
         Try
+            ' The current file, written by the program's own save.
+            SavefileName001 = LastData
+            Run(F, "SaveN")
+            Run(F, "SaveOld")
             Answer(OnForm(Of Form8)(Sub(P)
                                         Tab = P.TabControl1.SelectedIndex
                                         P.CheckBox1.Checked = True
@@ -92,21 +97,25 @@ Public Class HelperFormsTests
             Assert.Equal(17, Fields.Length)
             Assert.Equal({"True", "True", "True"}, {Fields(2), Fields(4), Fields(6)})
 
-            ' The exit keeps the window position; the next start reads the options behind the check.
+            ' The exit keeps the file and the window position; the next start reads the options.
             F.Left = 40
             F.Top = 30
             F.Close()
             F.Dispose()
-            Answer(Box(DialogResult.OK), OnForm(Of Form7)(Sub(H)
-                                                              HelperShown = True
-                                                              H.Button4.PerformClick()
-                                                          End Sub))
+            Answer(OnForm(Of Form7)(Sub(H)
+                                        HelperShown = True
+                                        H.Button4.PerformClick()
+                                    End Sub))
             F2 = OpenForm1()
-            Assert.Contains(Messages, Function(M) M.Contains("前回終了時に読込または保存がされていません。"))
+            Assert.Empty(Messages)
+            Assert.Equal("5.000", F2.TextBox001.Text)
+            Assert.NotEqual("0.000", F2.TextBox014.Text)
+            Assert.Equal(LastData, SavefileName001)
             Assert.True(HelperShown)
             Assert.Equal(New Point(40, 30), F2.Location)
         Finally
             File.Delete(SAVEINI)
+            File.Delete(LastData)
             If Not F.IsDisposed Then Shut(F)
             If F2 IsNot Nothing Then Shut(F2)
         End Try
