@@ -76,8 +76,9 @@ Partial Public Class Form6
         NextPage = False
 
         ' Button9 switches to automatic fitting and builds the preview through PageSet. PageSet
-        ' then runs once more on the next line.
-        Button9.PerformClick()
+        ' then runs once more on the next line. Its handler is called directly, because a click
+        ' on a hidden form (auto-print mode) does nothing.
+        Button9_Click(Button9, EventArgs.Empty)
 
         PageSet()
 
@@ -272,6 +273,8 @@ Partial Public Class Form6
                 PrintPreviewControl1.Visible = True
                 PrintPreviewControl1.Columns = 1 '行数
         End Select
+        ' The preview keeps its drawn pages until told to draw them again from the document.
+        PrintPreviewControl1.InvalidatePreview()
 
     End Sub
 
@@ -384,6 +387,12 @@ Partial Public Class Form6
             MsgBox(myerror(1), MsgBoxStyle.Exclamation, "注意")
             Exit Sub
         End If
+
+        ' The preview leaves its own controller on the document it drew, so printing goes back
+        ' through the standard one, which sends the pages to the printer.
+        PrintDocument1.PrintController = New Printing.StandardPrintController
+        PrintDocument2.PrintController = PrintDocument1.PrintController
+        PrintDocument3.PrintController = PrintDocument1.PrintController
 
         ' Pages 1 and 2 are always printed. Page 3 is printed only when the graphic goes on its
         ' own page.

@@ -38,12 +38,14 @@ Partial Public Class Form6
         ' out the same way.
         XXBOTTOM = e.PageSettings.PaperSize.Width - e.MarginBounds.Left - e.MarginBounds.Width
         YYBOTTOM = e.PageSettings.PaperSize.Height - e.MarginBounds.Top - e.MarginBounds.Height
+        PrinterUnit(PrintDocument1, e.Graphics)
 
         With e.Graphics
 
-            GraphicD(e.Graphics)
             PrintArea(e.Graphics)
             GridLine(e.Graphics)
+            ' GraphicD reads the row height NXXB, so it runs after GridLine has set it.
+            GraphicD(e.Graphics)
             DateTime(e.Graphics)
             PageNomber(e.Graphics)
             PageFootor(e.Graphics)
@@ -215,12 +217,14 @@ Partial Public Class Form6
         PAPERSIZEHEIGHT = e.PageSettings.PaperSize.Height
         XXBOTTOM = e.PageSettings.PaperSize.Width - e.MarginBounds.Left - e.MarginBounds.Width
         YYBOTTOM = e.PageSettings.PaperSize.Height - e.MarginBounds.Top - e.MarginBounds.Height
+        PrinterUnit(PrintDocument2, e.Graphics)
 
         With e.Graphics
 
-            GraphicD(e.Graphics)
             PrintArea(e.Graphics)
             GridLine(e.Graphics)
+            ' GraphicD reads the row height NXXB, so it runs after GridLine has set it.
+            GraphicD(e.Graphics)
             DateTime(e.Graphics)
             PageNomber(e.Graphics)
             PageFootor(e.Graphics)
@@ -330,6 +334,7 @@ Partial Public Class Form6
         PAPERSIZEHEIGHT = e.PageSettings.PaperSize.Height
         XXBOTTOM = e.PageSettings.PaperSize.Width - e.MarginBounds.Left - e.MarginBounds.Width
         YYBOTTOM = e.PageSettings.PaperSize.Height - e.MarginBounds.Top - e.MarginBounds.Height
+        PrinterUnit(PrintDocument3, e.Graphics)
 
         With e.Graphics
 
@@ -398,6 +403,20 @@ Partial Public Class Form6
     End Sub
 
 #End Region
+
+    ''' <summary>
+    ''' On the printer, the page is set to points scaled by 0.72, which is hundredths of an inch
+    ''' again, inside a container so that ResetTransform keeps the scale. Mono's printer graphics
+    ''' place text in other units than lines under the default Display unit. The preview is left
+    ''' as it is.
+    ''' </summary>
+    Private Sub PrinterUnit(ByVal Doc As Printing.PrintDocument, ByVal G As Graphics)
+        If Doc.PrintController.IsPreview Then Exit Sub
+        G.PageUnit = GraphicsUnit.Point
+        G.ScaleTransform(0.72, 0.72)
+        G.BeginContainer()
+        G.PageUnit = GraphicsUnit.Point
+    End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
