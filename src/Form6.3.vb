@@ -305,7 +305,8 @@ Partial Public Class Form6
                     VXAX = CDbl(b(36))
                     VXAY = CDbl(b(37))
 
-                    NextPage = CBool(b(38))
+                    ' The page layout follows CheckBox1, whose handler sets NextPage.
+                    CheckBox1.Checked = CBool(b(38))
                     SCAL = CInt(b(39))
                     XSCAL = CInt(b(40))
                     YSCAL = CInt(b(41))
@@ -316,7 +317,8 @@ Partial Public Class Form6
                     PLUSZERO = CInt(b(45))
                     strtemp = b(46)
                     i001 = CInt(b(47))
-                    FONTPG = New Drawing.Font(strtemp, i001, (Drawing.FontStyle.Regular))
+                    ' The pages take FONTPG from FontDialog2, so the font is set on the dialog.
+                    FontDialog2.Font = New Drawing.Font(strtemp, i001, (Drawing.FontStyle.Regular))
 
                     XXX = 1
                     YYY = 1
