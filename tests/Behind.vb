@@ -53,9 +53,9 @@ Friend Module Behind
     End Function
 
     Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
-        If Application.OpenForms.Count = 0 Then Return
-        Dim Top As Form = Application.OpenForms(Application.OpenForms.Count - 1)
-        If Not Top.Visible Then Return
+        ' The topmost visible form: Mono keeps a print preview's hidden status form in OpenForms.
+        Dim Top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(F) F.Visible)
+        If Top Is Nothing Then Return
         If Steps.Count > 0 AndAlso Steps.Peek()(Top) Then
             Steps.Dequeue()
         ElseIf IsBox(Top) Then
