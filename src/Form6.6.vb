@@ -405,13 +405,13 @@ Partial Public Class Form6
 #End Region
 
     ''' <summary>
-    ''' On the printer, the page is set to points scaled by 0.72, which is hundredths of an inch
-    ''' again, inside a container so that ResetTransform keeps the scale. Mono's printer graphics
-    ''' place text in other units than lines under the default Display unit. The preview is left
-    ''' as it is.
+    ''' On Mono's printer, the page is set to points scaled by 0.72, which is hundredths of an
+    ''' inch again, inside a container so that ResetTransform keeps the scale. Mono's printer
+    ''' graphics place text in other units than lines under the default Display unit. The preview
+    ''' and other runtimes are left as they are.
     ''' </summary>
     Private Sub PrinterUnit(ByVal Doc As Printing.PrintDocument, ByVal G As Graphics)
-        If Doc.PrintController.IsPreview Then Exit Sub
+        If Doc.PrintController.IsPreview OrElse Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
         G.PageUnit = GraphicsUnit.Point
         G.ScaleTransform(0.72, 0.72)
         G.BeginContainer()
