@@ -63,6 +63,11 @@ Friend Module Behind
         Loop
     End Sub
 
+    ''' <summary>Clicks a button from the message loop once the current step is over, so that a modal window it opens can be answered.</summary>
+    Sub Later(ByVal B As Button)
+        B.BeginInvoke(New MethodInvoker(AddressOf B.PerformClick))
+    End Sub
+
     Private Function IsBox(ByVal F As Form) As Boolean
         Return F.GetType().Name = "MessageBoxForm"
     End Function

@@ -22,11 +22,6 @@ Public Class HelperFormsTests
                       End Sub)
     End Function
 
-    ''' <summary>Clicks a button from the message loop, so that a modal window it opens can be answered.</summary>
-    Private Sub Later(ByVal F As Form, ByVal B As Button)
-        F.BeginInvoke(New MethodInvoker(AddressOf B.PerformClick))
-    End Sub
-
     <Fact>
     Sub TheInputHelperStepsEachValueIntoForm1()
         Dim F As Form1 = OpenForm1()
@@ -159,10 +154,10 @@ Public Class HelperFormsTests
         Dim StayedOpen As Boolean
         Try
             MFO9F = False
-            Answer(OnForm(Of Form8)(Sub(P) Later(P, P.Button3)),
+            Answer(OnForm(Of Form8)(Sub(P) Later(P.Button3)),
                    OnForm(Of Form9)(Sub(R)
                                         R.TextBoxUser04.Text = "ABCD-1234"
-                                        Later(R, R.Button1)
+                                        Later(R.Button1)
                                     End Sub),
                    Box(DialogResult.OK),
                    OnForm(Of Form9)(Sub(R)

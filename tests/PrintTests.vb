@@ -16,15 +16,15 @@ Public Class PrintTests
             Answer(OnForm(Of Form6)(Sub(G)
                                         AddHandler G.PrintDocument1.PrintPage, Sub() Drawn.Add(1)
                                         AddHandler G.PrintDocument2.PrintPage, Sub() Drawn.Add(2)
-                                        Pump()
+                                        Pump(500)
                                         Assert.Same(G.PrintDocument1, G.PrintPreviewControl1.Document)
                                         ' The diagram shares the first page with 25 rows of text, from the first preview on.
                                         Assert.Equal(Field(G, "YYHEIGHT") - 25 * Field(G, "NXXB") - Field(G, "GraphUM") - Field(G, "GraphBM"), PictureSizeY)
                                         G.NumericUpDown1.Value = 2
-                                        Pump()
+                                        Pump(500)
                                         Assert.Same(G.PrintDocument2, G.PrintPreviewControl1.Document)
                                         G.NumericUpDown1.Value = 1
-                                        Pump()
+                                        Pump(500)
                                         G.Button2.PerformClick()
                                         Assert.True(MFO6A)
                                     End Sub))
@@ -59,7 +59,7 @@ Public Class PrintTests
         Dim Before As Integer = PdfCount()
         Try
             Answer(OnForm(Of Form6)(Sub(G)
-                                        Pump()
+                                        Pump(500)
                                         G.CheckBox1.Checked = True
                                         Assert.Equal(3D, G.NumericUpDown1.Maximum)
                                         G.Button1.PerformClick()
@@ -82,19 +82,19 @@ Public Class PrintTests
         SavefileName001 = Saved
         Try
             Answer(OnForm(Of Form6)(Sub(G)
-                                        Pump()
+                                        Pump(500)
                                         Assert.False(G.Button8.Enabled)
                                         G.CheckBoxA.Checked = True
                                         G.TextBoxC.Text = "footer"
                                         G.CheckBox1.Checked = True
                                         G.FontDialog2.Font = New Font(G.FontDialog2.Font.FontFamily, 12)
                                         Run(G, "PageSet")
-                                        Pump()
+                                        Pump(500)
                                         Later(G.Button7)
                                     End Sub),
                    Box(DialogResult.OK),
                    OnForm(Of Form6)(Sub(G)
-                                        Pump()
+                                        Pump(500)
                                         Assert.True(G.Button8.Enabled, "Button8")
                                         G.Button2.PerformClick()
                                     End Sub))
@@ -127,21 +127,9 @@ Public Class PrintTests
         End Try
     End Sub
 
-    ''' <summary>Clicks a button once the current step is over, so that its message boxes can be answered.</summary>
-    Private Shared Sub Later(ByVal B As Button)
-        B.BeginInvoke(New Action(AddressOf B.PerformClick))
-    End Sub
-
     Private Shared Function Field(ByVal G As Form6, ByVal Name As String) As Integer
         Return CInt(GetType(Form6).GetField(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(G))
     End Function
-
-    Private Shared Sub Pump()
-        For N As Integer = 1 To 25
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Next
-    End Sub
 
     Private Shared Function PdfCount() As Integer
         Return If(Directory.Exists(PdfFolder), Directory.GetFiles(PdfFolder, "*.pdf").Length, 0)
