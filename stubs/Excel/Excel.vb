@@ -127,8 +127,8 @@ Namespace Microsoft.Office.Interop.Excel
 
         Public ReadOnly Property Columns(ByVal ColumnIndex As Object) As Range
             Get
-                Ranges.Add(Excel.Range.Parse(Me, CStr(ColumnIndex).Split(":"c)(0) & "1:" & CStr(ColumnIndex).Split(":"c)(1) & "1048576"))
-                Return Ranges(Ranges.Count - 1)
+                Dim Ends() As String = CStr(ColumnIndex).Split(":"c)
+                Return Range(Ends(0) & "1:" & Ends(1) & "1048576")
             End Get
         End Property
 
