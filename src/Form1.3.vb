@@ -464,6 +464,7 @@ Partial Public Class Form1
                 str126 += sr.ReadLine()
                 OP001 += 1
             Loop
+            sr.Close()
             Dim rahu As String
             Dim rahu2() As String
             Dim rahu3 As Integer
@@ -506,7 +507,6 @@ Partial Public Class Form1
                     Me.Top = CInt(rahu2(13))
                 End If
             End If
-            sr.Close()
         End If
     End Sub
 #End Region
@@ -519,6 +519,7 @@ Partial Public Class Form1
             Do While sr.Peek() <> -1
                 str126 += sr.ReadLine()
             Loop
+            sr.Close()
             Dim rahu2() As String
             rahu2 = str126.Split(",")
             Dim gg As Integer
@@ -530,7 +531,6 @@ Partial Public Class Form1
             For gg = 17 To 220
                 vxslo_(gg) = CDbl(rahu2(gg))
             Next gg
-            sr.Close()
             ' The values must be in vxslo_ before these three calls, which run in this order.
             MFormLoad()
             TextColor()
@@ -561,6 +561,7 @@ Partial Public Class Form1
                 str126 += sr.ReadLine()
                 OP001 += 1
             Loop
+            sr.Close()
             Dim rahu2() As String
             Dim rahu3 As Integer
             rahu2 = str126.Split(",")
@@ -636,10 +637,8 @@ Partial Public Class Form1
                 MsgBox( _
                     "このファイルは対数らせんの計算用ファイルではありません。", _
                     MsgBoxStyle.Exclamation)
-                sr.Close()
                 Exit Sub
             End If
-            sr.Close()
         End If
     End Sub
 #End Region

@@ -377,9 +377,8 @@ L0:     'End If
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click, MenuItem4.Click
 
-        ' And binds tighter than Or here, so this test passes when any one of its three And-groups
-        ' holds.
-        If D > 0# And A > 0# Or A = 0# And U > 0# And Q > 0# Or Q < 1# And K <= 20# And K >= 3# And R33 > 0# Then
+        ' This test passes only when every input passes CulCheck's rules.
+        If D > 0# And (A > 0# Or A = 0#) And U > 0# And (Q > 0# Or Q < 1#) And K <= 20# And K >= 3# And R33 > 0# Then
         Else
             Dim res As MsgBoxResult
             Dim msg(1) As String

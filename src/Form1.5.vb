@@ -17,8 +17,8 @@ Partial Public Class Form1
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click, MenuItem5.Click
         '保存
-        If D > 0 And A > 0 Or _
-           A = 0 And U > 0 And Q > 0 Or Q < 1 And K <= 20 And K >= 3 And R33 > 0 Then
+        If D > 0 And (A > 0 Or _
+           A = 0) And U > 0 And (Q > 0 Or Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
             Dim P(1) As String
             P(1) = Format("計算してください。", "") & vbCrLf
@@ -169,7 +169,7 @@ Partial Public Class Form1
                 If J1 = 3 Then I = I - 0.01
                 B1 = I / 180 * Math.PI
                 ' No sign change was found up to 90 degrees. The jump skips the update of L, and
-                ' the outer loop ends at the next check on I.
+                ' the calculation ends after the message, leaving the shown results as they were.
                 If I > 90 Then GoTo 1
             Loop Until J1 = 3 And N7 > 0
             N5 = N5 * D3
@@ -179,7 +179,7 @@ Partial Public Class Form1
             GoTo 2
 1:          MsgBox("対数らせんの内角が90度より大きい", MsgBoxStyle.OkOnly, "Error")
 2:          A2 = L1 - L
-            If I > 90 Then Exit Do
+            If I > 90 Then Exit Sub
             Alp2 = I / K
             S(1) = Math.PI * Alp2 / 180
             N(1, 1) = -A2
@@ -429,8 +429,8 @@ Partial Public Class Form1
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click, MenuItem10.Click
         '印刷
-        If D > 0 And A > 0 Or _
-           A = 0 And U > 0 And Q > 0 Or Q < 1 And K <= 20 And K >= 3 And R33 > 0 Then
+        If D > 0 And (A > 0 Or _
+           A = 0) And U > 0 And (Q > 0 Or Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
             Dim P(1) As String
             P(1) = Format("計算してください。", "") & vbCrLf
@@ -461,5 +461,6 @@ Partial Public Class Form1
         Dim Report As New Form2
         Call DATASAVELOAD()
         Report.ShowDialog()
+        Report.Dispose()
     End Sub
 End Class

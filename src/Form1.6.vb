@@ -198,12 +198,12 @@ Partial Public Class Form1
 
 #Region "計算処理：設計計算書・設計検討書"
     Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click, Button5.Click
-        ' And binds tighter than Or, so this guard passes when any one of three groups holds. D =
-        ' 2 with A = 1 passes whatever U, Q, K and R33 are. VB And/Or do not short-circuit, so
-        ' every comparison is evaluated.
-        If D > 0 And A > 0 Or
-            A = 0 And U > 0 And Q > 0 Or
-            Q < 1 And K <= 20 And K >= 3 And R33 > 0 Then
+        ' The guard holds only when every input passes CulCheck's rules, so after a failed check
+        ' it asks for a calculation. VB And/Or do not short-circuit, so every comparison is
+        ' evaluated.
+        If D > 0 And (A > 0 Or
+            A = 0) And U > 0 And (Q > 0 Or
+            Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
             Dim msg2(1) As String
             msg2(1) = Format("計算してください。") + vbCr + vbLf
@@ -239,11 +239,11 @@ Partial Public Class Form1
 
 #Region "計算処理：図面"
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click, MenuItem2.Click
-        ' This is the same three-way guard as the report menu; it stops the drawing from opening
-        ' before a calculation.
-        If D > 0 And A > 0 Or
-            A = 0 And U > 0 And Q > 0 Or
-            Q < 1 And K <= 20 And K >= 3 And R33 > 0 Then
+        ' This is the same guard as the report menu; it stops the drawing from opening before a
+        ' calculation.
+        If D > 0 And (A > 0 Or
+            A = 0) And U > 0 And (Q > 0 Or
+            Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
             Dim msg2(1) As String
             msg2(1) = Format("計算してください。") + vbCr + vbLf

@@ -27,7 +27,7 @@ Partial Public Class Form1
         XS.Cells(6, 2) = "粘着力"
         XS.Cells(6, 3) = "： C ="
         XS.Cells(6, 4) = TextBox004.Text
-        XS.Cells(6, 5) = "kN/㎥"
+        XS.Cells(6, 5) = "kN/㎡"
 
         XS.Cells(7, 2) = "土圧作用点までの係数（１以下）"
         XS.Cells(7, 3) = "： ma ="

@@ -86,11 +86,10 @@ Partial Public Class Form1
         Dim xlApp_ As Application
         Dim xlBook_ As Workbook
         Dim xlSheet_ As Worksheet
-        ' VB And binds tighter than Or, so this reads (D > 0 And A > 0) Or (A = 0 And U > 0 And Q
-        ' > 0). And/Or do not short-circuit, so every term is evaluated. An empty branch means the
-        ' results can be exported.
-        If D > 0 And A > 0 Or A = 0 And U > 0 And Q > 0 Then
-        ElseIf Q < 1 And K <= 20 And K >= 3 And R33 > 0 Then
+        ' This holds only when every input passes CulCheck's rules. And/Or do not short-circuit, so
+        ' every term is evaluated. An empty branch means the results can be exported.
+        If D > 0 And (A > 0 Or A = 0) And U > 0 And (Q > 0 Or
+            Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
             Dim dtm0(1) As String
             dtm0(1) = Format("計算してください。", "") + vbCrLf
@@ -123,8 +122,7 @@ Partial Public Class Form1
                 Cul()
             End If
         End If
-        ' This stays in force through ExcelOut. An error raised there and not handled inside it
-        ' resumes after the call here, and the export ends without a message.
+        ' Errors are passed over only while Excel, its workbook and a sheet are looked for.
         On Error Resume Next
         ' Reuses a running Excel if there is one, otherwise starts a new instance.
         xlApp_ = GetObject(, "excel.application")
@@ -136,15 +134,22 @@ Partial Public Class Form1
         ' If no sheet could be added to the active workbook, for example because there is none, a
         ' new workbook is created and its first sheet is used.
         If Err.Number <> 0 Then
+            On Error GoTo ExcelError
             xlBook_ = xlApp_.Workbooks.Add
             xlSheet_ = xlBook_.ActiveSheet
         End If
+        ' From here an error, for example no Excel to start or a box that does not hold a number,
+        ' ends the export with a message.
+        On Error GoTo ExcelError
         ReDim dtm(2)
         dtm(2) = Format("OKを押してから何もせず、", "") + vbCrLf
         dtm(2) = dtm(2) + Format("しばらくお待ちください。", "") + vbCrLf
         MsgBox(dtm(2), MsgBoxStyle.Exclamation, "注意")
         ExcelOut(xlSheet_)
         On Error GoTo 0
+        Exit Sub
+ExcelError:
+        MsgBox(Format("Excel へ出力できませんでした。", "") + vbCrLf + Err.Description, MsgBoxStyle.Exclamation, "注意")
     End Sub
 
     Private Sub DataGrid1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid1.Click
@@ -156,8 +161,8 @@ Partial Public Class Form1
     ''' Despite its name, this is wired to MenuItem22.Click, not to the grid.
     ''' </summary>
     Private Sub DataGrid1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem22.Click
-        If D > 0 And A > 0 Or A = 0 And U > 0 And Q > 0 Then
-        ElseIf Q < 1 And K <= 20 And K >= 3 And R33 > 0 Then
+        If D > 0 And (A > 0 Or A = 0) And U > 0 And (Q > 0 Or
+            Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
             Dim dtm(1) As String
             dtm(1) = Format("計算してください。", "") + vbCrLf

@@ -122,11 +122,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub EnableButton()
-        ' And binds tighter than Or, so the controls enable when any one of three groups holds.
-        ' The groups are D>0 and A>0; A=0 with U>0 and Q>0; or Q<1 with K in 3..20 and R33>0.
-        If D > 0 And A > 0 Or _
-           A = 0 And U > 0 And Q > 0 Or _
-           Q < 1 And K <= 20 And K >= 3 And R33 > 0 Then
+        ' The controls enable only when every input passes CulCheck's rules: D>0, A>=0, U>0,
+        ' K in 3..20 and R33>0.
+        If D > 0 And (A > 0 Or _
+           A = 0) And U > 0 And (Q > 0 Or _
+           Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
             Me.MenuItem2.Enabled = True
             Me.MenuItem4.Enabled = True
             Me.MenuItem5.Enabled = True
@@ -515,5 +515,6 @@ Partial Public Class Form1
         ' Set before ShowDialog so the flag is already True while Form6 loads and runs.
         Mform6PRINT = True
         f6.ShowDialog()
+        f6.Dispose()
     End Sub
 End Class

@@ -473,7 +473,7 @@ Partial Public Class Form1
         Me.TextBox12.ReadOnly = True
         Me.TextBox12.Size = New System.Drawing.Size(48, 22)
         Me.TextBox12.TabIndex = 44
-        Me.TextBox12.Text = "kN/㎥"
+        Me.TextBox12.Text = "kN/㎡"
         '
         'TextBox10
         '

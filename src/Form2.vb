@@ -75,7 +75,7 @@ Public Class Form2
 		 & vbNewLine & ":L[2]=" & vbNewLine & ":R[3]=" & vbNewLine & vbNewLine & vbNewLine & vbNewLine & _
 		 ":  L  =" & vbNewLine & ":  I   =" & vbNewLine & ":  P  =" & vbNewLine & ": KH =" & vbNewLine & ": LR =" & vbNewLine & ": YR ="
 		' Rows with no unit are left empty, as for ma, K and KH.
-		TextBox04.Text = vbNewLine & vbNewLine & "ｍ" & vbNewLine & "度" & vbNewLine & "kN/㎥" & vbNewLine & "kN/㎥" & _
+		TextBox04.Text = vbNewLine & vbNewLine & "ｍ" & vbNewLine & "度" & vbNewLine & "kN/㎥" & vbNewLine & "kN/㎡" & _
 		  vbNewLine & vbNewLine & "度" & vbNewLine & vbNewLine & "kN/㎡" & vbNewLine & "ｍ" & vbNewLine & "ｍ" & vbNewLine _
 		 & "ｍ" & vbNewLine & vbNewLine & vbNewLine & vbNewLine & "ｍ" & vbNewLine & "度" & vbNewLine & "kN" & vbNewLine _
 		  & vbNewLine & "ｍ" & vbNewLine & "ｍ"

@@ -63,7 +63,7 @@ Public Class Form3
         ' layout.
         TextBox01.Text = A000 + vbCrLf + vbCrLf + A001 + vbCrLf + A002 + vbCrLf + A003 + vbCrLf + A004 + vbCrLf + A005 + vbCrLf + A006 + vbCrLf + A007 + vbCrLf + A008 + vbCrLf + A009 + vbCrLf + A010 + vbCrLf + A011 + vbCrLf + vbCrLf + A012 + vbCrLf + vbCrLf + A013 + vbCrLf + A014 + vbCrLf + A015 + vbCrLf + A016 + vbCrLf + A017 + vbCrLf + A018
         TextBox02.Text = vbCrLf + vbCrLf + ":  D  =" + vbCrLf + ":  φ =" + vbCrLf + ":  γ =" + vbCrLf + ":  C  =" + vbCrLf + ": ma =" + vbCrLf + ":  δ =" + vbCrLf + ":  K  =" + vbCrLf + ":  q  =" + vbCrLf + ":L[1]=" + vbCrLf + ":L[2]=" + vbCrLf + ":R[3]=" + vbCrLf + vbCrLf + vbCrLf + vbCrLf + ":  L  =" + vbCrLf + ":  I   =" + vbCrLf + ":  P  =" + vbCrLf + ": KH =" + vbCrLf + ": LR =" + vbCrLf + ": YR ="
-        TextBox04.Text = vbCrLf + vbCrLf + "ｍ" + vbCrLf + "度" + vbCrLf + "kN/㎥" + vbCrLf + "kN/㎥" + vbCrLf + vbCrLf + "度" + vbCrLf + vbCrLf + "kN/㎡" + vbCrLf + "ｍ" + vbCrLf + "ｍ" + vbCrLf + "ｍ" + vbCrLf + vbCrLf + vbCrLf + vbCrLf + "ｍ" + vbCrLf + "度" + vbCrLf + "kN" + vbCrLf + vbCrLf + "ｍ" + vbCrLf + "ｍ"
+        TextBox04.Text = vbCrLf + vbCrLf + "ｍ" + vbCrLf + "度" + vbCrLf + "kN/㎥" + vbCrLf + "kN/㎡" + vbCrLf + vbCrLf + "度" + vbCrLf + vbCrLf + "kN/㎡" + vbCrLf + "ｍ" + vbCrLf + "ｍ" + vbCrLf + "ｍ" + vbCrLf + vbCrLf + vbCrLf + vbCrLf + "ｍ" + vbCrLf + "度" + vbCrLf + "kN" + vbCrLf + vbCrLf + "ｍ" + vbCrLf + "ｍ"
         ' All three tabs use the same label, symbol and unit columns as page 1.
         TextBox06.Text = TextBox01.Text
         TextBox07.Text = TextBox02.Text

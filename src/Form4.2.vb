@@ -1093,7 +1093,7 @@ Nexθ6:
         'C の表示
         Dim PC(1) As Integer
         Dim T_PC As String
-        T_PC = "C =" & Format(C, "##0.##0") & "kN/㎥"
+        T_PC = "C =" & Format(C, "##0.##0") & "kN/㎡"
         PC(0) = E_(0) * (SCAL + SCALPLUS) + XXX
         PC(1) = Y_(50) * (SCAL + SCALPLUS) + YYY - GRP.MeasureString(T_PQFai, FONTPG).Height * 2.5
         ScaleTrans(FTango)

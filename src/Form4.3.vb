@@ -22,10 +22,9 @@ Partial Public Class Form4
 #End Region
 
     Private Sub GraphicRedraw()
-        ' And binds tighter than Or, so this reads as (D > 0 And A > 0) Or (A = 0 And U > 0 And Q
-        ' > 0) Or (Q < 1 And K between 3 and 20 And R33 > 0). Every comparison is evaluated,
+        ' This holds only when every input passes CulCheck's rules. Every comparison is evaluated,
         ' because And and Or do not short-circuit.
-        If D > 0 And A > 0 Or A = 0 And U > 0 And Q > 0 Or Q < 1 And K <= 20 And K >= 3 And R33 > 0 Then '計算結果^℃が評価されることの判断
+        If D > 0 And (A > 0 Or A = 0) And U > 0 And (Q > 0 Or Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then '計算結果^℃が評価されることの判断
             Dim OrbeeGraphic As Graphics
             Dim StF, StF2, StF3 As New StringFormat 'オブジェクトをインスタンス化
             StF.Alignment = StringAlignment.Center
@@ -99,6 +98,7 @@ Partial Public Class Form4
                 GraphicGraphic(OrbeeGraphic)
                 .ResetTransform()
             End With
+            OrbeeGraphic.Dispose()
 
         End If
     End Sub
@@ -331,7 +331,7 @@ Partial Public Class Form4
             YYY = SAVEY - OX1(0)
             Me.Width = 600
             Me.Height = 600
-            G = Nothing
+            G.Dispose()
         End If
 
 
@@ -435,8 +435,8 @@ Partial Public Class Form4
             Me.Close()
         Else
             If Clipboard.ContainsData(DataFormats.Bitmap) Then
-                ' From here on, errors do not stop execution. Each Err.Number test chooses a
-                ' fallback instead.
+                ' While Excel, its workbook and a sheet are looked for, errors do not stop execution.
+                ' Each Err.Number test chooses a fallback instead.
                 On Error Resume Next '実行中のExcelが無い場合次を実行
                 Dim xlApp As excel.Application = CType(GetObject(, "excel.application"), excel.Application)
                 If Err.Number Then
@@ -451,9 +451,12 @@ Partial Public Class Form4
 
                 'エラー処理
                 If Err.Number Then
+                    On Error GoTo ExcelError
                     xlBook = xlApp.Workbooks.Add
                     xlSheet = xlBook.ActiveSheet
                 End If
+                ' From here an error ends the paste with a message.
+                On Error GoTo ExcelError
                 ' Pastes the captured bitmap with its top-left corner at cell B2.
                 xlSheet.Paste(xlSheet.Cells(2, 2))
 
@@ -466,6 +469,9 @@ Partial Public Class Form4
                 On Error GoTo 0
             End If
         End If
+        Exit Sub
+ExcelError:
+        MsgBox(Format("Excel へ出力できませんでした。", "") + vbCrLf + Err.Description, MsgBoxStyle.Exclamation, "注意")
     End Sub
     Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
         ExcelFromClipBoard()

@@ -121,11 +121,13 @@ Partial Public Class Form6
         ' This runs on every tick, so a settings file created or deleted later enables or disables
         ' Button8.
         SetPSL()
-        ' The date picker is reset to today on every tick.
-        DateTimePickerA.Value = Today
+        ' The date picker follows today only while the date is off; once on, the chosen date stays.
+        If Not CheckBoxA.Checked Then DateTimePickerA.Value = Today
     End Sub
 
     Private Sub ToolTipSetUp001()
+        ' PSLL is brought up to date first, so the load and save tooltips tell of the file as it is.
+        SetPSL()
         ToolTip1.SetToolTip(Button1, "印刷します。")
         ' BPNOM is fixed into the text at the time of the call, so this method must run again
         ' whenever BPNOM changes.
@@ -296,9 +298,9 @@ Partial Public Class Form6
             MessageBox.Show(ex.Message)
         End Try
 
-        ' PrintDocument3 gets the settings only when PageSet selects page 3.
         PrintDocument1.DefaultPageSettings = PPrintSetting
         PrintDocument2.DefaultPageSettings = PPrintSetting
+        PrintDocument3.DefaultPageSettings = PPrintSetting
 
         Try
             PageSet()
@@ -374,11 +376,11 @@ Partial Public Class Form6
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
 
-        ' Printing is allowed only when one of these result conditions holds. Otherwise a warning
+        ' Printing is allowed only when every input passes CulCheck's rules. Otherwise a warning
         ' is shown and nothing is printed.
-        If (D > 0 And A > 0) Or _
-            (A = 0 And U > 0 And Q > 0) Or _
-            (Q < 1 And K <= 20 And K >= 3 And R33 > 0) _
+        If D > 0 And (A > 0 Or _
+            A = 0) And U > 0 And (Q > 0 Or _
+            Q < 1) And K <= 20 And K >= 3 And R33 > 0 _
              Then
 
         Else

@@ -153,15 +153,14 @@ Partial Public Class Form6
             ' The field order here fixes the indices OpenNew reads: b(0)-b(4) page, b(5)-b(14)
             ' stamp A, b(15)-b(24) stamp B, b(25)-b(34) stamp C, b(35)-b(47) graphic settings.
             ' Every line must end with a comma. No value may contain a comma or a line break, or
-            ' every later index shifts.
+            ' every later index shifts, so a comma in the footer text is written full-width.
             sw.WriteLine(CStr(PPrintSetting.Margins.Bottom) & "," & CStr(PPrintSetting.Margins.Left) & ",")
             sw.WriteLine(CStr(PPrintSetting.Margins.Right) & "," & CStr(PPrintSetting.Margins.Top) & "," & PPrintSetting.PaperSize.PaperName & ",")
 
             sw.WriteLine(CStr(CheckBoxA.Checked) & "," & CStr(CheckBoxAU.Checked) & "," & CStr(CheckBoxAB.Checked) & ",")
             sw.WriteLine(CStr(CheckBoxAS.Checked) & "," & ComboBoxA1.Text & "," & ComboBoxA2.Text & ",")
             sw.WriteLine(NumericUpDownAX.Text & "," & NumericUpDownAY.Text & "," & FONTA.FontFamily.Name & ",")
-            ' Size is a Single, but OpenNew reads it back with CInt. A size of 10.5 reloads as 10
-            ' and 11.5 as 12, because halves round to even.
+            ' Size is a Single, and OpenNew reads it back as one, so 10.5 reloads as 10.5.
             sw.WriteLine(CStr(FONTA.Size) & ",")
 
             sw.WriteLine(CStr(CheckBoxB.Checked) & "," & CStr(CheckBoxBU.Checked) & "," & CStr(CheckBoxBB.Checked) & ",")
@@ -170,7 +169,7 @@ Partial Public Class Form6
             sw.WriteLine(CStr(FONTB.Size) & ",")
 
             sw.WriteLine(CStr(CheckBoxC.Checked) & "," & CStr(CheckBoxCU.Checked) & "," & CStr(CheckBoxCB.Checked) & ",")
-            sw.WriteLine(CStr(CheckBoxCS.Checked) & "," & TextBoxC.Text & "," & ComboBoxC.Text & ",")
+            sw.WriteLine(CStr(CheckBoxCS.Checked) & "," & TextBoxC.Text.Replace(",", "，") & "," & ComboBoxC.Text & ",")
             sw.WriteLine(NumericUpDownCX.Text & "," & NumericUpDownCY.Text & "," & FONTC.FontFamily.Name & ",")
             sw.WriteLine(CStr(FONTC.Size) & ",")
 
@@ -231,23 +230,26 @@ Partial Public Class Form6
                 A = A & sr.ReadLine()
                 cnt = cnt + 1
             Loop
+            sr.Close()
             b = A.Split(CChar(","))
             i = UBound(b, 1)
 
             Dim strtemp As String
-            Dim i001 As Integer
+            Dim i001 As Single
             Dim S1 As System.Drawing.Printing.PaperSize
             ' The file has 14 lines and UBound 35 without the graphic block, or 20 lines and
             ' UBound 48 with it. The trailing comma on the last line adds one empty element, so 35
-            ' fields give UBound 35. In VB, And binds tighter than Or in this condition.
-            If cnt = 14 Or cnt = 20 And i = 35 Or (i = 48) Then
+            ' fields give UBound 35.
+            If (cnt = 14 And i = 35) Or (cnt = 20 And i = 48) Then
 
-                ' Margins go to PPrintSetting, while the paper size goes to each document's
-                ' default page settings.
+                ' Margins go to PPrintSetting, which all three documents print with, while the paper
+                ' size goes to each document's default page settings.
                 PPrintSetting.Margins.Bottom = CInt(b(0))
                 PPrintSetting.Margins.Left = CInt(b(1))
                 PPrintSetting.Margins.Right = CInt(b(2))
                 PPrintSetting.Margins.Top = CInt(b(3))
+                PrintDocument2.DefaultPageSettings = PPrintSetting
+                PrintDocument3.DefaultPageSettings = PPrintSetting
                 'プリンタの設定作成
                 For Each S1 In PrintDocument1.PrinterSettings.PaperSizes
                     ' If no paper name matches, the paper size stays as it was. A match is applied
@@ -267,7 +269,7 @@ Partial Public Class Form6
                 ComboBoxA2.Text = b(10)
                 NumericUpDownAX.Text = b(11)
                 NumericUpDownAY.Text = b(12)
-                i001 = CInt(b(14))
+                i001 = CSng(b(14))
                 strtemp = b(13)
                 ' Only family and size are restored, and the style is always Regular. The font is
                 ' set on the dialog, not on FONTA.
@@ -281,7 +283,7 @@ Partial Public Class Form6
                 ComboBoxB2.Text = b(20)
                 NumericUpDownBX.Text = b(21)
                 NumericUpDownBY.Text = b(22)
-                i001 = CInt(b(24))
+                i001 = CSng(b(24))
                 strtemp = b(23)
                 FontDialogB.Font = New Drawing.Font(strtemp, i001, (Drawing.FontStyle.Regular))
 
@@ -293,7 +295,7 @@ Partial Public Class Form6
                 ComboBoxC.Text = b(30)
                 NumericUpDownCX.Text = b(31)
                 NumericUpDownCY.Text = b(32)
-                i001 = CInt(b(34))
+                i001 = CSng(b(34))
                 strtemp = b(33)
                 FontDialogC.Font = New Drawing.Font(strtemp, i001, (Drawing.FontStyle.Regular))
 
@@ -316,7 +318,7 @@ Partial Public Class Form6
                     YAM = CInt(b(44))
                     PLUSZERO = CInt(b(45))
                     strtemp = b(46)
-                    i001 = CInt(b(47))
+                    i001 = CSng(b(47))
                     ' The pages take FONTPG from FontDialog2, so the font is set on the dialog.
                     FontDialog2.Font = New Drawing.Font(strtemp, i001, (Drawing.FontStyle.Regular))
 
@@ -328,8 +330,6 @@ Partial Public Class Form6
                 ' A file with unexpected counts leaves every control unchanged.
                 MsgBox("このファイルは印刷用設定ファイルではありません。", MsgBoxStyle.Exclamation)
             End If
-
-            sr.Close()
 
         End If
 

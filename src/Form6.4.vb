@@ -56,9 +56,7 @@ Partial Public Class Form6
                         Case "No.  XX"
                             PP1 = "No. " & BPNON
                         Case "XX/TT"
-                            ' Only this case writes spaces around the slash. The explicit "XX/TT"
-                            ' choice below writes none.
-                            PP1 = BPNON & " / " & BPNOM
+                            PP1 = BPNON & "/" & BPNOM
                     End Select
                     PN1.DrawString(PP1, FONTB, Brushes.Black, PP(0), PP(1), stringFormat02)
                     If CheckBoxBU.Checked = True Then
@@ -337,6 +335,7 @@ Partial Public Class Form6
 
 
         GL1 = Nothing
+        GP.Dispose()
         ' The offset used to centre a 32-column line inside NYYA columns. The division is
         ' floating, so for NYYA 35 the result is (35 - 32) / 2 * 20 = 30, and for NYYA 33 it is
         ' 10. It goes negative when fewer than 32 columns fit.

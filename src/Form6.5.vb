@@ -670,7 +670,7 @@ Partial Public Class Form6
             XYP0021(1) = Y_(50) * (SCAL + SCALPLUS) + YYY - .MeasureString(W0019, FONTPG).Height * 4
             .DrawString(W0021, FONTPG, Brushes.Black, XYP0021(0), XYP0021(1), stringFormat03)
 
-            Dim W0023 As String = "C =" & Format(C, "##0.##0") & "kN/㎥"
+            Dim W0023 As String = "C =" & Format(C, "##0.##0") & "kN/㎡"
             Dim XYP0023(1) As Integer
             XYP0023(0) = E_(0) * (SCAL + SCALPLUS) + XXX
             XYP0023(1) = Y_(50) * (SCAL + SCALPLUS) + YYY - .MeasureString(W0019, FONTPG).Height * 2.5

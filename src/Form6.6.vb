@@ -158,7 +158,7 @@ Partial Public Class Form6
                 .DrawString(STPRINT(IP / 2 + 46), FONTAP, Brushes.Black, IPRINT(IP + 83), IPRINT(IP + 84), stringFormat02)
             Next IP
 
-            STPRINT(52) = "ｍ" : STPRINT(53) = "度" : STPRINT(54) = "kN/㎥" : STPRINT(55) = "kN/㎥" : STPRINT(56) = "" _
+            STPRINT(52) = "ｍ" : STPRINT(53) = "度" : STPRINT(54) = "kN/㎥" : STPRINT(55) = "kN/㎡" : STPRINT(56) = "" _
             : STPRINT(57) = "度" : STPRINT(58) = "" : STPRINT(59) = "kN/㎡" : STPRINT(60) = "ｍ" : STPRINT(61) = "ｍ" : STPRINT(62) = "ｍ"
 
             For IP = 0 To 20 Step 2

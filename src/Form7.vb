@@ -181,7 +181,9 @@ Public Class Form7
             myGraphics.DrawArc(Pens.Red, w_Point_1(0), w_Point_1(1), 30, 30, 0, 360)
         End If
 
-        myGraphics = Nothing
+        myGraphics.Dispose()
+        w_Font.Dispose()
+        w_Pen_P2.Dispose()
     End Sub
     '==================================
     Private Sub Change()

@@ -88,6 +88,8 @@ Public Class Form8
                                     strVersion = "(" & getServicePack() & ")"
                                     OSVer = "Windows XP" & strVersion
                             End Select
+                        Case Else
+                            OSVer = "（不明）"
                     End Select
 
                     '' Windows 3.1 (Win32sがインストールされている場合）

@@ -33,6 +33,19 @@ Public Class ExcelTests
     End Sub
 
     <Fact>
+    Sub AnExportThatFailsPartwaySaysSo()
+        Dim F As Form1 = Calculated()
+        Try
+            F.TextBox001.Text = "5-1"
+            Answer()
+            F.MenuItem20.PerformClick()
+            Assert.StartsWith("Excel へ出力できませんでした。", Messages.Last())
+        Finally
+            Shut(F)
+        End Try
+    End Sub
+
+    <Fact>
     Sub ExportBeforeACalculationAsksForOne()
         Dim F As Form1 = OpenForm1()
         Try

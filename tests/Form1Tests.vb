@@ -53,6 +53,26 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Sub AfterAFailedCheckSavingAsksForACalculation()
+        Dim Saved As String = TempFile("si-unchecked.txt")
+        Dim F As Form1 = OpenForm1()
+        Try
+            Fill(F, 0, 30, 18, 0, 0.5, 0, 10, 0, 0, 0, 1)
+            Answer()
+            F.Button1.PerformClick()
+            Answer(FileAs(Saved), OnForm(Of Form2)(Sub(Dlg) Dlg.Close()))
+            F.MenuItem5.PerformClick()
+            F.MenuItem10.PerformClick()
+            Assert.Equal({"計算してください。" & vbCrLf, "計算してください。" & vbCrLf}, Messages)
+            Assert.False(File.Exists(Saved))
+            Pump(700)
+            Assert.False(F.Button10.Enabled Or F.Button2.Enabled)
+        Finally
+            Shut(F)
+        End Try
+    End Sub
+
+    <Fact>
     Sub ClearWarnsOnChangedInputThenEmptiesEverything()
         Dim F As Form1 = Calculated()
         Try

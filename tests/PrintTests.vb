@@ -62,6 +62,16 @@ Public Class PrintTests
                                         Pump(500)
                                         G.CheckBox1.Checked = True
                                         Assert.Equal(3D, G.NumericUpDown1.Maximum)
+                                        Later(G.Button5)
+                                    End Sub),
+                   Function(Dlg)
+                       If Dlg.GetType().Name <> "DialogForm" Then Return False
+                       Dlg.DialogResult = DialogResult.Cancel
+                       Return True
+                   End Function,
+                   OnForm(Of Form6)(Sub(G)
+                                        ' The page setup reaches the third page too, unseen in the preview.
+                                        Assert.Same(G.PrintDocument1.DefaultPageSettings, G.PrintDocument3.DefaultPageSettings)
                                         G.Button1.PerformClick()
                                         G.CheckBox1.Checked = False
                                         Assert.Equal(2D, G.NumericUpDown1.Maximum)
@@ -85,11 +95,13 @@ Public Class PrintTests
                                         Pump(500)
                                         Assert.False(G.Button8.Enabled)
                                         G.CheckBoxA.Checked = True
-                                        G.TextBoxC.Text = "footer"
+                                        G.DateTimePickerA.Value = Today.AddDays(-3)
+                                        G.TextBoxC.Text = "foot,er"
                                         G.CheckBox1.Checked = True
                                         G.FontDialog2.Font = New Font(G.FontDialog2.Font.FontFamily, 12)
                                         Run(G, "PageSet")
                                         Pump(500)
+                                        Assert.Equal(Today.AddDays(-3), G.DateTimePickerA.Value)
                                         Later(G.Button7)
                                     End Sub),
                    Box(DialogResult.OK),
@@ -107,16 +119,17 @@ Public Class PrintTests
                    Box(DialogResult.OK),
                    OnForm(Of Form6)(Sub(G)
                                         Assert.True(G.CheckBoxA.Checked, "CheckBoxA")
-                                        Assert.Equal("footer", G.TextBoxC.Text)
+                                        Assert.Equal("foot，er", G.TextBoxC.Text)
+                                        Assert.Same(G.PrintDocument1.DefaultPageSettings, G.PrintDocument3.DefaultPageSettings)
                                         Assert.True(G.CheckBox1.Checked, "CheckBox1")
                                         Assert.True(NextPage, "NextPage")
                                         Assert.Equal(12.0F, G.FontDialog2.Font.Size)
                                         G.Button2.PerformClick()
                                     End Sub))
             F.Button7.PerformClick()
-            File.WriteAllText(Saved & "p", "not settings")
+            ' 14 lines whose footer holds a comma: one field too many.
+            File.WriteAllLines(Saved & "p", File.ReadAllLines(Saved & "p").Take(14).Select(Function(Line) Line.Replace("，", ",")))
             Answer(OnForm(Of Form6)(Sub(G) Later(G.Button8)),
-                   Box(DialogResult.OK),
                    Box(DialogResult.OK),
                    OnForm(Of Form6)(Sub(G) G.Button2.PerformClick()))
             F.Button7.PerformClick()
