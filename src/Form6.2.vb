@@ -75,6 +75,11 @@ Partial Public Class Form6
         GraphicOn = False
         NextPage = False
 
+        ' Every page prints with PPrintSetting, so a change from the page setup or from a settings
+        ' file reaches pages 2 and 3 even when they were never previewed.
+        PrintDocument2.DefaultPageSettings = PPrintSetting
+        PrintDocument3.DefaultPageSettings = PPrintSetting
+
         ' Button9 switches to automatic fitting and builds the preview through PageSet. PageSet
         ' then runs once more on the next line. Its handler is called directly, because a click
         ' on a hidden form (auto-print mode) does nothing.
@@ -300,7 +305,6 @@ Partial Public Class Form6
 
         PrintDocument1.DefaultPageSettings = PPrintSetting
         PrintDocument2.DefaultPageSettings = PPrintSetting
-        PrintDocument3.DefaultPageSettings = PPrintSetting
 
         Try
             PageSet()

@@ -242,14 +242,12 @@ Partial Public Class Form6
             ' fields give UBound 35.
             If (cnt = 14 And i = 35) Or (cnt = 20 And i = 48) Then
 
-                ' Margins go to PPrintSetting, which all three documents print with, while the paper
-                ' size goes to each document's default page settings.
+                ' Margins go to PPrintSetting, while the paper size goes to each document's
+                ' default page settings.
                 PPrintSetting.Margins.Bottom = CInt(b(0))
                 PPrintSetting.Margins.Left = CInt(b(1))
                 PPrintSetting.Margins.Right = CInt(b(2))
                 PPrintSetting.Margins.Top = CInt(b(3))
-                PrintDocument2.DefaultPageSettings = PPrintSetting
-                PrintDocument3.DefaultPageSettings = PPrintSetting
                 'プリンタの設定作成
                 For Each S1 In PrintDocument1.PrinterSettings.PaperSizes
                     ' If no paper name matches, the paper size stays as it was. A match is applied
