@@ -109,10 +109,10 @@ Partial Public Class Form1
         Dim n As Integer
         For n = 0 To 220
             ' Every variable takes its value from the just-cleared TextBox001, so all end up with
-            ' the same value. This must happen before the boxes are refilled below. vxslo_ needs
+            ' the same value. This must happen before the boxes are refilled below. SlotValues needs
             ' an upper bound of at least 220, and T_, G_, E_ and Y_ at least 50, or these loops
             ' throw.
-            vxslo_(n) = Val(TextBox001.Text)
+            SlotValues(n) = Val(TextBox001.Text)
         Next
         For n = 0 To 50
             T_(n) = Val(TextBox001.Text)

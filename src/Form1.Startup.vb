@@ -526,12 +526,12 @@ Partial Public Class Form1
             ' The file must give at least 221 comma-separated numbers, indices 0..220, or the read
             ' throws.
             For gg = 0 To 16
-                vxslo_(gg) = CDbl(rahu2(gg))
+                SlotValues(gg) = CDbl(rahu2(gg))
             Next gg
             For gg = 17 To 220
-                vxslo_(gg) = CDbl(rahu2(gg))
+                SlotValues(gg) = CDbl(rahu2(gg))
             Next gg
-            ' The values must be in vxslo_ before these three calls, which run in this order.
+            ' The values must be in SlotValues before these three calls, which run in this order.
             MFormLoad()
             TextColor()
             DataGridLoad()

@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class Form2
 	Dim FnameVX As String
-	Dim vxssv_(16) As Double
+	Dim SaveValues(16) As Double
 	Dim fName As String
 	Dim DefX As Integer
 	Dim DefY As Integer
@@ -44,23 +44,23 @@ Public Class Form2
 
 		' This order fixes the file layout. Indices 0 to 16 must line up with the label rows in
 		' TextBox02 and the value rows built in QSaveLock1 to QSaveLock3.
-		vxssv_(0) = D
-		vxssv_(1) = A
-		vxssv_(2) = U
-		vxssv_(3) = C
-		vxssv_(4) = Q
-		vxssv_(5) = T
-		vxssv_(6) = K
-		vxssv_(7) = Q11
-		vxssv_(8) = L11
-		vxssv_(9) = L22
-		vxssv_(10) = R33
-		vxssv_(11) = L
-		vxssv_(12) = I
-		vxssv_(13) = P
-		vxssv_(14) = S
-		vxssv_(15) = LR
-		vxssv_(16) = YR
+		SaveValues(0) = D
+		SaveValues(1) = A
+		SaveValues(2) = U
+		SaveValues(3) = C
+		SaveValues(4) = Q
+		SaveValues(5) = T
+		SaveValues(6) = K
+		SaveValues(7) = Q11
+		SaveValues(8) = L11
+		SaveValues(9) = L22
+		SaveValues(10) = R33
+		SaveValues(11) = L
+		SaveValues(12) = I
+		SaveValues(13) = P
+		SaveValues(14) = S
+		SaveValues(15) = LR
+		SaveValues(16) = YR
 
 		' A000 and A012 take rows 0 and 14, which are left blank in the other columns.
 		TextBox01.Text = A000 & vbNewLine & vbNewLine & A001 & vbNewLine & A002 & vbNewLine & A003 & vbNewLine & A004 _
@@ -178,7 +178,7 @@ Public Class Form2
 		' all. Every value carries a trailing comma, so splitting gives 222 parts with an empty
 		' last one. The preview readers rely on the first 17 staying in this order.
 		For i = 0 To 16
-			sw.Write(CStr(vxssv_(i)) & ",")
+			sw.Write(CStr(SaveValues(i)) & ",")
 		Next
 		For i = 0 To 50
 			sw.Write(CStr(T_(i)) & ",")
@@ -321,9 +321,9 @@ Public Class Form2
 	End Sub
 
 	Private Sub QSaveLock1()
-		' This local array hides the field of the same name, so previewing a slot never overwrites
-		' the current values that QSave writes.
-		Dim vxssv_(16) As Double
+		' A local array of its own, so previewing a slot never overwrites the current values that
+		' QSave writes.
+		Dim SavedValues(16) As Double
 		If (Dir(fName) <> "") Then
 			Dim i As Integer
 			Dim sr As System.IO.StreamReader
@@ -339,21 +339,21 @@ Public Class Form2
 			' field that does not start with a number into 0.
 			Dim split As String() = sreadAll.Split(New Char() {","c})
 			For i = 0 To 16
-				vxssv_(i) = Val(split(i))
+				SavedValues(i) = Val(split(i))
 			Next
 			TextBox03.TextAlign = HorizontalAlignment.Right
 			' Format "##0.##0" rounds to at most three decimals, so 12.34567 shows as 12.346. The
 			' blank rows match the label column in TextBox02.
-			TextBox03.Text = vbNewLine & vbNewLine & Format$(vxssv_(0), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(1), "##0.##0") & vbNewLine & Format$(vxssv_(2), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(3), "##0.##0") & vbNewLine & Format$(vxssv_(4), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(5), "##0.##0") & vbNewLine & Format$(vxssv_(6), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(7), "##0.##0") & vbNewLine & Format$(vxssv_(8), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(9), "##0.##0") & vbNewLine & Format$(vxssv_(10), "##0.##0") & vbNewLine _
-				& vbNewLine & vbNewLine & vbNewLine & Format$(vxssv_(11), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(12), "##0.##0") & vbNewLine & Format$(vxssv_(13), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(14), "##0.##0") & vbNewLine & Format$(vxssv_(15), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(16), "##0.##0")
+			TextBox03.Text = vbNewLine & vbNewLine & Format$(SavedValues(0), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(1), "##0.##0") & vbNewLine & Format$(SavedValues(2), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(3), "##0.##0") & vbNewLine & Format$(SavedValues(4), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(5), "##0.##0") & vbNewLine & Format$(SavedValues(6), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(7), "##0.##0") & vbNewLine & Format$(SavedValues(8), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(9), "##0.##0") & vbNewLine & Format$(SavedValues(10), "##0.##0") & vbNewLine _
+				& vbNewLine & vbNewLine & vbNewLine & Format$(SavedValues(11), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(12), "##0.##0") & vbNewLine & Format$(SavedValues(13), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(14), "##0.##0") & vbNewLine & Format$(SavedValues(15), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(16), "##0.##0")
 			TextBox05.TextAlign = HorizontalAlignment.Center
 			' Shows the file system's last write time, not anything stored inside the file.
 			TextBox05.Text = "ファイルの更新日時：" + CStr(System.IO.File.GetLastWriteTime(fName))
@@ -420,8 +420,8 @@ Public Class Form2
 	End Sub
 
 	Private Sub QSaveLock2()
-		' Local copy, as in QSaveLock1, so the preview leaves the field used by QSave untouched.
-		Dim vxssv_(16) As Double
+		' A local array, as in QSaveLock1, so the preview leaves the field used by QSave untouched.
+		Dim SavedValues(16) As Double
 		If (Dir(fName) <> "") Then
 			Dim i As Integer
 			Dim sr As System.IO.StreamReader
@@ -433,20 +433,20 @@ Public Class Form2
 			End While
 			Dim split As String() = sreadAll.Split(New Char() {","c})
 			For i = 0 To 16
-				vxssv_(i) = Val(split(i))
+				SavedValues(i) = Val(split(i))
 			Next
 
 			TextBox08.TextAlign = HorizontalAlignment.Right
-			TextBox08.Text = vbNewLine & vbNewLine & Format$(vxssv_(0), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(1), "##0.##0") & vbNewLine & Format$(vxssv_(2), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(3), "##0.##0") & vbNewLine & Format$(vxssv_(4), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(5), "##0.##0") & vbNewLine & Format$(vxssv_(6), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(7), "##0.##0") & vbNewLine & Format$(vxssv_(8), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(9), "##0.##0") & vbNewLine & Format$(vxssv_(10), "##0.##0") & vbNewLine _
-				& vbNewLine & vbNewLine & vbNewLine & Format$(vxssv_(11), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(12), "##0.##0") & vbNewLine & Format$(vxssv_(13), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(14), "##0.##0") & vbNewLine & Format$(vxssv_(15), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(16), "##0.##0")
+			TextBox08.Text = vbNewLine & vbNewLine & Format$(SavedValues(0), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(1), "##0.##0") & vbNewLine & Format$(SavedValues(2), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(3), "##0.##0") & vbNewLine & Format$(SavedValues(4), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(5), "##0.##0") & vbNewLine & Format$(SavedValues(6), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(7), "##0.##0") & vbNewLine & Format$(SavedValues(8), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(9), "##0.##0") & vbNewLine & Format$(SavedValues(10), "##0.##0") & vbNewLine _
+				& vbNewLine & vbNewLine & vbNewLine & Format$(SavedValues(11), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(12), "##0.##0") & vbNewLine & Format$(SavedValues(13), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(14), "##0.##0") & vbNewLine & Format$(SavedValues(15), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(16), "##0.##0")
 			TextBox10.TextAlign = HorizontalAlignment.Center
 			TextBox10.Text = "ファイルの更新日時：" + CStr(System.IO.File.GetLastWriteTime(fName))
 			sr.Close()
@@ -507,8 +507,8 @@ Public Class Form2
 	End Sub
 
 	Private Sub QSaveLock3()
-		' Local copy, as in QSaveLock1, so the preview leaves the field used by QSave untouched.
-		Dim vxssv_(16) As Double
+		' A local array, as in QSaveLock1, so the preview leaves the field used by QSave untouched.
+		Dim SavedValues(16) As Double
 		If (Dir(fName) <> "") Then
 			Dim i As Integer
 			Dim sr As System.IO.StreamReader
@@ -520,20 +520,20 @@ Public Class Form2
 			End While
 			Dim split As String() = sreadAll.Split(New Char() {","c})
 			For i = 0 To 16
-				vxssv_(i) = Val(split(i))
+				SavedValues(i) = Val(split(i))
 			Next
 
 			TextBox13.TextAlign = HorizontalAlignment.Right
-			TextBox13.Text = vbNewLine & vbNewLine & Format$(vxssv_(0), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(1), "##0.##0") & vbNewLine & Format$(vxssv_(2), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(3), "##0.##0") & vbNewLine & Format$(vxssv_(4), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(5), "##0.##0") & vbNewLine & Format$(vxssv_(6), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(7), "##0.##0") & vbNewLine & Format$(vxssv_(8), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(9), "##0.##0") & vbNewLine & Format$(vxssv_(10), "##0.##0") & vbNewLine _
-				& vbNewLine & vbNewLine & vbNewLine & Format$(vxssv_(11), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(12), "##0.##0") & vbNewLine & Format$(vxssv_(13), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(14), "##0.##0") & vbNewLine & Format$(vxssv_(15), "##0.##0") & vbNewLine _
-				& Format$(vxssv_(16), "##0.##0")
+			TextBox13.Text = vbNewLine & vbNewLine & Format$(SavedValues(0), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(1), "##0.##0") & vbNewLine & Format$(SavedValues(2), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(3), "##0.##0") & vbNewLine & Format$(SavedValues(4), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(5), "##0.##0") & vbNewLine & Format$(SavedValues(6), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(7), "##0.##0") & vbNewLine & Format$(SavedValues(8), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(9), "##0.##0") & vbNewLine & Format$(SavedValues(10), "##0.##0") & vbNewLine _
+				& vbNewLine & vbNewLine & vbNewLine & Format$(SavedValues(11), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(12), "##0.##0") & vbNewLine & Format$(SavedValues(13), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(14), "##0.##0") & vbNewLine & Format$(SavedValues(15), "##0.##0") & vbNewLine _
+				& Format$(SavedValues(16), "##0.##0")
 			TextBox15.TextAlign = HorizontalAlignment.Center
 			TextBox15.Text = "ファイルの更新日時：" + CStr(System.IO.File.GetLastWriteTime(fName))
 			sr.Close()

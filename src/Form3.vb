@@ -418,7 +418,7 @@ Public Class Form3
 
 #Region "QLoad"
     ''' <summary>
-    ''' Copies the fields of FnameVX into vxslo_(0) to vxslo_(220) as strings.
+    ''' Copies the fields of FnameVX into SlotValues(0) to SlotValues(220).
     ''' </summary>
     Private Sub QLoad()
         Dim aryValue As String()
@@ -426,7 +426,7 @@ Public Class Form3
         Dim data As String
         Dim i As Integer
         ' The file is checked again because it may have been removed since the last timer tick. If
-        ' it is gone, vxslo_ and SavefileName001 keep their old values.
+        ' it is gone, SlotValues and SavefileName001 keep their old values.
         If Dir(FnameVX, FileAttribute.Normal) <> "" Then
             ' Encoding.Default is the system ANSI code page, so the save files must be written in
             ' that same encoding.
@@ -441,11 +441,11 @@ Public Class Form3
             ' IndexOutOfRangeException.
             For i = 0 To 16
                 aryValue = data.Split(",")
-                vxslo_(i) = aryValue(i)
+                SlotValues(i) = aryValue(i)
             Next
             For h As Integer = 17 To 220
                 aryValue = data.Split(",")
-                vxslo_(h) = aryValue(h)
+                SlotValues(h) = aryValue(h)
             Next
             ' Records which file the current input set came from.
             SavefileName001 = FnameVX

@@ -10,10 +10,10 @@ Module Module1
     Public L22 As Double, R33 As Double, L As Double
     Public I As Double, P As Double, S As Double, LR As Double
     ''' <summary>
-    ''' VB array bounds are upper indices: vxslo_ holds 221 elements (0 to 220), and each (50) array
+    ''' VB array bounds are upper indices: SlotValues holds 221 elements (0 to 220), and each (50) array
     ''' holds 51 (0 to 50).
     ''' </summary>
-    Public vxslo_(220) As Double, T_(50) As Double, E_(50) As Double
+    Public SlotValues(220) As Double, T_(50) As Double, E_(50) As Double
     Public Y_(50) As Double, G_(50) As Double, YR As Double
     Public MFO3A As Boolean, MKFO4 As Boolean, MFO6A As Boolean
     Public MFO7A As Boolean, MFO9 As Boolean, MFO9F As Boolean, MForm8TabControl1SelectedIndex2 As Boolean, Mform6PRINT As Boolean
