@@ -452,31 +452,28 @@ Partial Public Class Form1
 
 #Region "起動設定用のファイルを読込み"
     Private Sub LoadingA()
-        Dim OP001 As Integer
+        Dim LineCount As Integer
         ' Lines are joined with no separator, so each line must end with a comma or its last field
         ' merges with the next line's first field.
         If Dir(SAVEINI) <> "" Then
             Dim sr As StreamReader = New StreamReader(SAVEINI, System.Text.Encoding.Default)
-            OP001 = 0
-            Dim str126 As String = ""
-            Dim str171() As String
+            LineCount = 0
+            Dim FileText As String = ""
             Do While sr.Peek() <> -1
-                str126 += sr.ReadLine()
-                OP001 += 1
+                FileText += sr.ReadLine()
+                LineCount += 1
             Loop
             sr.Close()
-            Dim rahu As String
-            Dim rahu2() As String
-            Dim rahu3 As Integer
-            rahu = str126
-            rahu2 = rahu.Split(",")
-            rahu3 = UBound(rahu2)
+            Dim Fields() As String
+            Dim LastField As Integer
+            Fields = FileText.Split(",")
+            LastField = UBound(Fields)
             ' Only a file of exactly 9 lines and 17 fields is used; any other shape is ignored
             ' without a message.
-            If OP001 = 9 And rahu3 = 16 Then
+            If LineCount = 9 And LastField = 16 Then
                 'ファイルの読み込みデータ格納ファイル名 = 開いているファイル名
-                If rahu2(2) = "True" Then
-                    SavefileName001 = rahu2(11)
+                If Fields(2) = "True" Then
+                    SavefileName001 = Fields(11)
                     SaveN()
                     ' The branch depends on Save01 as left by SaveN(): "DataSave" uses the
                     ' reference loader, an empty value warns that nothing was loaded or saved, and
@@ -484,27 +481,25 @@ Partial Public Class Form1
                     If Save01 = "DataSave" Then
                         QLoading()
                     ElseIf Save01 = "" Then
-                        ReDim str171(1)
-                        str171(1) = Format("前回終了時に読込または保存がされていません。", "") + vbCrLf
-                        MsgBox(str171(1), MsgBoxStyle.Exclamation, "注意")
+                        MsgBox("前回終了時に読込または保存がされていません。" + vbCrLf, MsgBoxStyle.Exclamation, "注意")
                     Else
                         Loading()
                         ' Loading's Clear() empties the file name, so the file just read is made
                         ' the current one again.
-                        SavefileName001 = rahu2(11)
+                        SavefileName001 = Fields(11)
                     End If
                 End If
-                If rahu2(4) = "True" Then
+                If Fields(4) = "True" Then
                     Button6.PerformClick()
                 End If
-                If rahu2(6) = "True" Then
+                If Fields(6) = "True" Then
                     ' StartPosition must be Manual, or the form overrides Left and Top when it is
                     ' shown.
                     StartPosition = FormStartPosition.Manual
                     ' Fields 12 and 13 hold the saved left and top; a non-numeric value throws in
                     ' CInt.
-                    Me.Left = CInt(rahu2(12))
-                    Me.Top = CInt(rahu2(13))
+                    Me.Left = CInt(Fields(12))
+                    Me.Top = CInt(Fields(13))
                 End If
             End If
         End If
@@ -515,21 +510,21 @@ Partial Public Class Form1
     Private Sub QLoading()
         If Dir(SavefileName001) <> "" Then
             Dim sr As StreamReader = New StreamReader(SavefileName001, System.Text.Encoding.Default)
-            Dim str126 As String = ""
+            Dim FileText As String = ""
             Do While sr.Peek() <> -1
-                str126 += sr.ReadLine()
+                FileText += sr.ReadLine()
             Loop
             sr.Close()
-            Dim rahu2() As String
-            rahu2 = str126.Split(",")
+            Dim Fields() As String
+            Fields = FileText.Split(",")
             Dim gg As Integer
             ' The file must give at least 221 comma-separated numbers, indices 0..220, or the read
             ' throws.
             For gg = 0 To 16
-                SlotValues(gg) = CDbl(rahu2(gg))
+                SlotValues(gg) = CDbl(Fields(gg))
             Next gg
             For gg = 17 To 220
-                SlotValues(gg) = CDbl(rahu2(gg))
+                SlotValues(gg) = CDbl(Fields(gg))
             Next gg
             ' The values must be in SlotValues before these three calls, which run in this order.
             MFormLoad()
@@ -552,64 +547,64 @@ Partial Public Class Form1
         Dim ww As Integer
         If Dir(SavefileName001) <> "" Then
             Dim sr As StreamReader = New StreamReader(SavefileName001, System.Text.Encoding.Default)
-            Dim OP001 As Integer
-            Dim str126 As String
-            str126 = ""
+            Dim LineCount As Integer
+            Dim FileText As String
+            FileText = ""
             gg = 0
-            OP001 = 0
+            LineCount = 0
             Do While sr.Peek() <> -1
-                str126 += sr.ReadLine()
-                OP001 += 1
+                FileText += sr.ReadLine()
+                LineCount += 1
             Loop
             sr.Close()
-            Dim rahu2() As String
-            Dim rahu3 As Integer
-            rahu2 = str126.Split(",")
-            rahu3 = UBound(rahu2)
+            Dim Fields() As String
+            Dim LastField As Integer
+            Fields = FileText.Split(",")
+            LastField = UBound(Fields)
             ' A calculation file must have exactly 70 lines and 309 fields; otherwise nothing on
             ' the form is changed.
-            If OP001 = 70 And rahu3 = 308 Then
+            If LineCount = 70 And LastField = 308 Then
                 ' Clear() runs before the fields are filled, so values from an earlier file do not
                 ' remain.
                 Clear()
                 ' Inputs sit at every third field from 3 to 33, and results from 37 to 52,
                 ' skipping 34 to 36.
-                TextBox001.Text = rahu2(3)
-                TextBox002.Text = rahu2(6)
-                TextBox003.Text = rahu2(9)
-                TextBox004.Text = rahu2(12)
-                TextBox005.Text = rahu2(15)
-                TextBox006.Text = rahu2(18)
-                TextBox007.Text = rahu2(21)
-                TextBox008.Text = rahu2(24)
-                TextBox009.Text = rahu2(27)
-                TextBox010.Text = rahu2(30)
-                TextBox011.Text = rahu2(33)
-                TextBox012.Text = rahu2(37)
-                TextBox013.Text = rahu2(40)
-                TextBox014.Text = rahu2(43)
-                TextBox015.Text = rahu2(46)
-                TextBox016.Text = rahu2(49)
-                TextBox017.Text = rahu2(52)
+                TextBox001.Text = Fields(3)
+                TextBox002.Text = Fields(6)
+                TextBox003.Text = Fields(9)
+                TextBox004.Text = Fields(12)
+                TextBox005.Text = Fields(15)
+                TextBox006.Text = Fields(18)
+                TextBox007.Text = Fields(21)
+                TextBox008.Text = Fields(24)
+                TextBox009.Text = Fields(27)
+                TextBox010.Text = Fields(30)
+                TextBox011.Text = Fields(33)
+                TextBox012.Text = Fields(37)
+                TextBox013.Text = Fields(40)
+                TextBox014.Text = Fields(43)
+                TextBox015.Text = Fields(46)
+                TextBox016.Text = Fields(49)
+                TextBox017.Text = Fields(52)
                 ' The numeric variables are parsed from the same fields as the text boxes; a
                 ' non-numeric field throws here after the boxes are already filled.
-                D = CDbl(rahu2(3))
-                A = CDbl(rahu2(6))
-                U = CDbl(rahu2(9))
-                C = CDbl(rahu2(12))
-                Q = CDbl(rahu2(15))
-                T = CDbl(rahu2(18))
-                K = CDbl(rahu2(21))
-                Q11 = CDbl(rahu2(24))
-                L11 = CDbl(rahu2(27))
-                L22 = CDbl(rahu2(30))
-                R33 = CDbl(rahu2(33))
-                L = CDbl(rahu2(37))
-                I = CDbl(rahu2(40))
-                P = CDbl(rahu2(43))
-                S = CDbl(rahu2(46))
-                LR = CDbl(rahu2(49))
-                YR = CDbl(rahu2(52))
+                D = CDbl(Fields(3))
+                A = CDbl(Fields(6))
+                U = CDbl(Fields(9))
+                C = CDbl(Fields(12))
+                Q = CDbl(Fields(15))
+                T = CDbl(Fields(18))
+                K = CDbl(Fields(21))
+                Q11 = CDbl(Fields(24))
+                L11 = CDbl(Fields(27))
+                L22 = CDbl(Fields(30))
+                R33 = CDbl(Fields(33))
+                L = CDbl(Fields(37))
+                I = CDbl(Fields(40))
+                P = CDbl(Fields(43))
+                S = CDbl(Fields(46))
+                LR = CDbl(Fields(49))
+                YR = CDbl(Fields(52))
                 TextColor()
                 ' Each of the 51 result rows takes five fields starting at 54; T_, G_, E_ and Y_
                 ' are fields 54, 55, 56 and 57 of each row, so ww = 59 gives row 1 and ww = 304
@@ -618,19 +613,19 @@ Partial Public Class Form1
                     gg = ww - 54
                     ' gg is always a multiple of 5, so gg / 5 is a whole number even though "/"
                     ' returns a Double.
-                    T_(gg / 5) = CDbl(rahu2(ww))
+                    T_(gg / 5) = CDbl(Fields(ww))
                 Next ww
                 For ww = 55 To 305 Step 5
                     gg = ww - 55
-                    G_(gg / 5) = CDbl(rahu2(ww))
+                    G_(gg / 5) = CDbl(Fields(ww))
                 Next ww
                 For ww = 56 To 306 Step 5
                     gg = ww - 56
-                    E_(gg / 5) = CDbl(rahu2(ww))
+                    E_(gg / 5) = CDbl(Fields(ww))
                 Next ww
                 For ww = 57 To 307 Step 5
                     gg = ww - 57
-                    Y_(gg / 5) = CDbl(rahu2(ww))
+                    Y_(gg / 5) = CDbl(Fields(ww))
                 Next ww
                 DataGridLoad()
             Else
