@@ -12,7 +12,7 @@ Partial Public Class Form1
     Friend WithEvents DataColumn5 As System.Data.DataColumn
 #End Region
 
-    Private WriteError As Boolean
+    Private InputChanged As Boolean
     Private CheckError As Boolean
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click, MenuItem5.Click
@@ -20,23 +20,23 @@ Partial Public Class Form1
         If D > 0 And (A > 0 Or _
            A = 0) And U > 0 And (Q > 0 Or Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
-            Dim P(1) As String
-            P(1) = Format("計算してください。", "") & vbCrLf
-            MsgBox(P(1), MsgBoxStyle.Exclamation, "注意")
+            Dim msg(1) As String
+            msg(1) = Format("計算してください。", "") & vbCrLf
+            MsgBox(msg(1), MsgBoxStyle.Exclamation, "注意")
             Exit Sub
         End If
         Call Preset()
-        If WriteError = True Then
+        If InputChanged = True Then
             Dim Answer As Integer
-            Dim P(1) As String
-            P(1) = Format("入力情報が変更されていますが、計算処理されていません。", "") & vbCrLf & vbCrLf
-            P(1) = P(1) & Format("Ok で計算処理をしたあと、処理を実行します。", "") & vbCrLf
-            P(1) = P(1) & Format("Cancel で処理を中止します。", "") & vbCrLf
-            Answer = MsgBox(P(1), MsgBoxStyle.OkCancel Or MsgBoxStyle.Question Or _
+            Dim msg(1) As String
+            msg(1) = Format("入力情報が変更されていますが、計算処理されていません。", "") & vbCrLf & vbCrLf
+            msg(1) = msg(1) & Format("Ok で計算処理をしたあと、処理を実行します。", "") & vbCrLf
+            msg(1) = msg(1) & Format("Cancel で処理を中止します。", "") & vbCrLf
+            Answer = MsgBox(msg(1), MsgBoxStyle.OkCancel Or MsgBoxStyle.Question Or _
             MsgBoxStyle.Critical, "注意")
-            ' WriteError is cleared before the answer is read, so after Cancel the next save does
+            ' InputChanged is cleared before the answer is read, so after Cancel the next save does
             ' not prompt again unless Preset sets it.
-            WriteError = False
+            InputChanged = False
             If Answer = MsgBoxResult.Ok Then
                 Call CulCheck()
                 If CheckError = True Then
@@ -331,7 +331,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub CulCheck()
         'データの変換
-        Dim P(6) As String
+        Dim msg(6) As String
         D = Val(TextBox001.Text)
         A = Val(TextBox002.Text)
         U = Val(TextBox003.Text)
@@ -347,9 +347,9 @@ Partial Public Class Form1
         With TextBox001
             If D > 0 Then
             Else
-                P(1) = Format("入力ミス", "") & vbCrLf
-                P(1) = P(1) & Format("深さは 0m 以上です", "") & vbCrLf
-                MsgBox(P(1), MsgBoxStyle.Exclamation, "計算中止")
+                msg(1) = Format("入力ミス", "") & vbCrLf
+                msg(1) = msg(1) & Format("深さは 0m 以上です", "") & vbCrLf
+                MsgBox(msg(1), MsgBoxStyle.Exclamation, "計算中止")
                 .Focus()
                 CheckError = True
             End If
@@ -358,9 +358,9 @@ Partial Public Class Form1
         With TextBox002
             If A > 0 Or A = 0 Then
             Else
-                P(2) = Format("入力ミス", "") & vbCrLf
-                P(2) = P(2) & Format("内部摩擦角は 0°以上です", "") & vbCrLf
-                MsgBox(P(2), MsgBoxStyle.Exclamation, "計算中止")
+                msg(2) = Format("入力ミス", "") & vbCrLf
+                msg(2) = msg(2) & Format("内部摩擦角は 0°以上です", "") & vbCrLf
+                MsgBox(msg(2), MsgBoxStyle.Exclamation, "計算中止")
                 .Focus()
                 CheckError = True
             End If
@@ -369,9 +369,9 @@ Partial Public Class Form1
         With TextBox003
             If U > 0 Then
             Else
-                P(3) = Format("入力ミス", "") & vbCrLf
-                P(3) = P(3) & Format("単位重量は 0 以上です", "") & vbCrLf
-                MsgBox(P(3), MsgBoxStyle.Exclamation, "計算中止")
+                msg(3) = Format("入力ミス", "") & vbCrLf
+                msg(3) = msg(3) & Format("単位重量は 0 以上です", "") & vbCrLf
+                MsgBox(msg(3), MsgBoxStyle.Exclamation, "計算中止")
                 .Focus()
                 CheckError = True
             End If
@@ -380,9 +380,9 @@ Partial Public Class Form1
         With TextBox005
             If Q >= 0 And Q <= 1 Then
             Else
-                P(4) = Format("入力ミス", "") & vbCrLf
-                P(4) = P(4) & Format("土圧作用点までの係数は 0 以上 1 以下です", "") & vbCrLf
-                MsgBox(P(4), MsgBoxStyle.Exclamation, "計算中止")
+                msg(4) = Format("入力ミス", "") & vbCrLf
+                msg(4) = msg(4) & Format("土圧作用点までの係数は 0 以上 1 以下です", "") & vbCrLf
+                MsgBox(msg(4), MsgBoxStyle.Exclamation, "計算中止")
                 .Focus()
                 CheckError = True
             End If
@@ -392,9 +392,9 @@ Partial Public Class Form1
             ' K from 3 to 20 keeps the column index into N at 24 or less.
             If K <= 20 And K >= 3 Then
             Else
-                P(5) = Format("入力ミス", "") & vbCrLf
-                P(5) = P(5) & Format("分割数 20≧K≧3 です", "") & vbCrLf
-                MsgBox(P(5), MsgBoxStyle.Exclamation, "計算中止")
+                msg(5) = Format("入力ミス", "") & vbCrLf
+                msg(5) = msg(5) & Format("分割数 20≧K≧3 です", "") & vbCrLf
+                MsgBox(msg(5), MsgBoxStyle.Exclamation, "計算中止")
                 .Focus()
                 CheckError = True
             End If
@@ -403,9 +403,9 @@ Partial Public Class Form1
         With TextBox011
             If R33 > 0 Then
             Else
-                P(6) = Format("入力ミス", "") & vbCrLf
-                P(6) = P(6) & Format("半径増分値は 0m 以上です", "") & vbCrLf
-                MsgBox(P(6), MsgBoxStyle.Exclamation, "計算中止")
+                msg(6) = Format("入力ミス", "") & vbCrLf
+                msg(6) = msg(6) & Format("半径増分値は 0m 以上です", "") & vbCrLf
+                MsgBox(msg(6), MsgBoxStyle.Exclamation, "計算中止")
                 .Focus()
                 CheckError = True
             End If
@@ -432,21 +432,21 @@ Partial Public Class Form1
         If D > 0 And (A > 0 Or _
            A = 0) And U > 0 And (Q > 0 Or Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
-            Dim P(1) As String
-            P(1) = Format("計算してください。", "") & vbCrLf
-            MsgBox(P(1), MsgBoxStyle.Exclamation, "注意")
+            Dim msg(1) As String
+            msg(1) = Format("計算してください。", "") & vbCrLf
+            MsgBox(msg(1), MsgBoxStyle.Exclamation, "注意")
             Exit Sub
         End If
         Call Preset()
-        If WriteError = True Then
+        If InputChanged = True Then
             Dim Answer As Integer
-            Dim P(1) As String
-            P(1) = Format("入力情報が変更されていますが、計算処理されていません。", "") & vbCrLf & vbCrLf
-            P(1) = P(1) & Format("Ok で計算処理をしたあと、処理を実行します。", "") & vbCrLf
-            P(1) = P(1) & Format("Cancel で処理を中止します。", "") & vbCrLf
-            Answer = MsgBox(P(1), MsgBoxStyle.OkCancel Or MsgBoxStyle.Question Or _
+            Dim msg(1) As String
+            msg(1) = Format("入力情報が変更されていますが、計算処理されていません。", "") & vbCrLf & vbCrLf
+            msg(1) = msg(1) & Format("Ok で計算処理をしたあと、処理を実行します。", "") & vbCrLf
+            msg(1) = msg(1) & Format("Cancel で処理を中止します。", "") & vbCrLf
+            Answer = MsgBox(msg(1), MsgBoxStyle.OkCancel Or MsgBoxStyle.Question Or _
             MsgBoxStyle.Critical, "注意")
-            WriteError = False
+            InputChanged = False
             If Answer = MsgBoxResult.Ok Then
                 Call CulCheck()
                 If CheckError = True Then
@@ -458,9 +458,9 @@ Partial Public Class Form1
                 Exit Sub
             End If
         End If
-        Dim Report As New Form2
+        Dim f2 As New Form2
         Call DATASAVELOAD()
-        Report.ShowDialog()
-        Report.Dispose()
+        f2.ShowDialog()
+        f2.Dispose()
     End Sub
 End Class

@@ -78,7 +78,7 @@ Partial Public Class Form1
 #Region "計算処理：確認"
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, MenuItem11.Click
         Preset()
-        If WriteError = True Then
+        If InputChanged = True Then
             Dim msg1(1) As String
             Dim MsgBoxresult1 As Integer
             msg1(1) = Format("入力情報が変更されています。") + vbCr + vbLf + vbCr + vbLf
@@ -87,7 +87,7 @@ Partial Public Class Form1
             MsgBoxresult1 = MsgBox(msg1(1), MsgBoxStyle.Critical + MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton1, "注意")
             ' The flag is cleared whichever button is pressed, so the same change is warned about
             ' only once.
-            WriteError = False
+            InputChanged = False
             ' Ok goes straight on to the confirmation window without recalculating.
             If MsgBoxresult1 = MsgBoxResult.Ok Then
             Else
@@ -177,14 +177,14 @@ Partial Public Class Form1
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ' On Cancel the current inputs and results are kept and nothing is cleared.
         Preset()
-        If WriteError = True Then
+        If InputChanged = True Then
             Dim msg1(1) As String
             Dim MsgBoxresult1 As Integer
             msg1(1) = Format("入力情報が変更されていますが、計算処理されていません。") + vbCr + vbLf + vbCr + vbLf
             msg1(1) += Format("Ok で計算処理をしたあと、処理を実行します。") + vbCr + vbLf
             msg1(1) += Format("Cancel で処理を中止します。") + vbCr + vbLf
             MsgBoxresult1 = MsgBox(msg1(1), MsgBoxStyle.Critical + MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton1, "注意")
-            WriteError = False
+            InputChanged = False
             If MsgBoxresult1 = MsgBoxResult.Ok Then
             Else
                 Exit Sub
@@ -211,14 +211,14 @@ Partial Public Class Form1
             Exit Sub
         End If
         Preset()
-        If WriteError = True Then
+        If InputChanged = True Then
             Dim msg1(1) As String
             Dim MsgBoxresult1 As Integer
             msg1(1) = Format("入力情報が変更されていますが、計算処理されていません。") + vbCr + vbLf + vbCr + vbLf
             msg1(1) += Format("Ok で計算処理をしたあと、処理を実行します。") + vbCr + vbLf
             msg1(1) += Format("Cancel で処理を中止します。") + vbCr + vbLf
             MsgBoxresult1 = MsgBox(msg1(1), MsgBoxStyle.Critical + MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton1, "注意")
-            WriteError = False
+            InputChanged = False
             If MsgBoxresult1 = MsgBoxResult.Ok Then
                 ' CulCheck must run before Cul. On a failed check the flag is reset so the next
                 ' attempt starts clean, and Form4 is not opened.
@@ -251,14 +251,14 @@ Partial Public Class Form1
             Exit Sub
         End If
         Preset()
-        If WriteError = True Then
+        If InputChanged = True Then
             Dim msg1(1) As String
             Dim MsgBoxresult1 As Integer
             msg1(1) = Format("入力情報が変更されていますが、計算処理されていません。") + vbCr + vbLf + vbCr + vbLf
             msg1(1) += Format("Ok で計算処理をしたあと、処理を実行します。") + vbCr + vbLf
             msg1(1) += Format("Cancel で処理を中止します。") + vbCr + vbLf
             MsgBoxresult1 = MsgBox(msg1(1), MsgBoxStyle.Critical + MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton1, "注意")
-            WriteError = False
+            InputChanged = False
             If MsgBoxresult1 = MsgBoxResult.Ok Then
                 ' On a failed check the flag is reset and the drawing window is not opened.
                 CulCheck()

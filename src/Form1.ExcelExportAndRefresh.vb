@@ -77,9 +77,9 @@ Partial Public Class Form1
         ' Set before ShowDialog, which blocks until Form4 closes, so the click below happens only
         ' after the dialog is gone.
         ExcelDefault = True
-        Dim T As New Form4
-        T.ShowDialog()
-        T.MenuItem9.PerformClick()
+        Dim f4 As New Form4
+        f4.ShowDialog()
+        f4.MenuItem9.PerformClick()
     End Sub
     Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click, Button12.Click
         Dim dtm() As String
@@ -96,19 +96,19 @@ Partial Public Class Form1
             MsgBox(dtm0(1), MsgBoxStyle.Exclamation, "注意")
             Exit Sub
         End If
-        ' If Preset raises WriteError, recalculation must happen before export so the sheet
+        ' If Preset raises InputChanged, recalculation must happen before export so the sheet
         ' matches the inputs on screen.
         Preset()
-        If WriteError = True Then
+        If InputChanged = True Then
             Dim J As Integer
             Dim dtm1(1) As String
             dtm1(1) = Format("入力情報が変更されていますが、計算処理されていません。", "") + vbCrLf + vbCrLf
             dtm1(1) = dtm1(1) + Format("Ok で計算処理をしたあと、処理を実行します。", "") + vbCrLf
             dtm1(1) = dtm1(1) + Format("Cancel で処理を中止します。", "") + vbCrLf
             J = MsgBox(dtm1(1), MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, "注意")
-            ' WriteError is cleared before the answer is read, so Cancel also drops the pending
+            ' InputChanged is cleared before the answer is read, so Cancel also drops the pending
             ' warning.
-            WriteError = False
+            InputChanged = False
             If J = MsgBoxResult.Cancel Then
                 Exit Sub
             Else
@@ -157,10 +157,7 @@ ExcelError:
         ToolTip1.SetToolTip(DataGrid1, "出力結果ですので、変更できません。" + vbCrLf + "ダブルクリックで分割点 " + CStr(DataGrid1.CurrentRowIndex + 1) + " をグラフィックで表示します。")
     End Sub
 
-    ''' <summary>
-    ''' Despite its name, this is wired to MenuItem22.Click, not to the grid.
-    ''' </summary>
-    Private Sub DataGrid1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem22.Click
+    Private Sub MenuItem22_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem22.Click
         If D > 0 And (A > 0 Or A = 0) And U > 0 And (Q > 0 Or
             Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
@@ -170,14 +167,14 @@ ExcelError:
             Exit Sub
         End If
         Preset()
-        If WriteError = True Then
+        If InputChanged = True Then
             Dim J As Integer
             Dim dtm1(1) As String
             dtm1(1) = Format("入力情報が変更されていますが、計算処理されていません。", "") + vbCrLf + vbCrLf
             dtm1(1) = dtm1(1) + Format("Ok で計算処理をしたあと、処理を実行します。", "") + vbCrLf
             dtm1(1) = dtm1(1) + Format("Cancel で処理を中止します。", "") + vbCrLf
             J = MsgBox(dtm1(1), MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, "注意")
-            WriteError = False
+            InputChanged = False
             If J = MsgBoxResult.Cancel Then
                 Exit Sub
             Else
@@ -191,22 +188,22 @@ ExcelError:
         End If
         ' RowNo and MKFO4 are set before ShowDialog so they are in place while Form4 is open.
         RowNo = DataGrid1.CurrentRowIndex
-        Dim T As New Form4
+        Dim f4 As New Form4
         MKFO4 = True
-        T.ShowDialog()
+        f4.ShowDialog()
     End Sub
 
     Private Sub MenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem17.Click
-        Dim T As New Form8
-        MForm8TabControl1SelectedIndex2 = True
-        T.ShowDialog()
-        T.Dispose()
+        Dim f8 As New Form8
+        MForm8TabControl1SelectedIndex1 = True
+        f8.ShowDialog()
+        f8.Dispose()
     End Sub
 
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
-        Dim T As New Form8
-        T.ShowDialog()
-        T.Dispose()
+        Dim f8 As New Form8
+        f8.ShowDialog()
+        f8.Dispose()
     End Sub
 
     Private Sub SaveN()

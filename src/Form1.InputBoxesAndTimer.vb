@@ -218,8 +218,7 @@ Partial Public Class Form1
         DefaultSettingX = Me.Left
         DefaultSettingY = Me.Top
 
-        ' This Q is a local line counter. It hides the Q that EnableButton tests.
-        Dim Q, QZ As Integer
+        Dim LineCount, LastField As Integer
 
         ' If the settings file is missing, or has any other shape, nothing is saved on exit.
         If Dir(SAVEINI, FileAttribute.Normal) <> "" Then
@@ -229,12 +228,12 @@ Partial Public Class Form1
                 ' Lines are joined with no separator. This still splits correctly because every
                 ' saved line ends with a comma.
                 TextLine = TextLine + sr.ReadLine()
-                Q = Q + 1
+                LineCount = LineCount + 1
             End While
 
             Dim AllData() As String = TextLine.Split(","c)
 
-            QZ = UBound(AllData)
+            LastField = UBound(AllData)
 
             sr.Close()
 
@@ -242,7 +241,7 @@ Partial Public Class Form1
             ' file written below has 16 commas, so it passes this check when it is next read: 1 on
             ' the first line, 2 on each of the next five lines, 1 on the file name line, 2 on the
             ' position line and 2 on the key line.
-            If Q = 9 And QZ = 16 Then
+            If LineCount = 9 And LastField = 16 Then
                 If Dir(SAVEINI, FileAttribute.Normal) <> "" Then
                     ' FileMode.CreateNew throws if the file still exists, so the old file must be
                     ' deleted first.
@@ -287,9 +286,9 @@ Partial Public Class Form1
         Else
             Call Preset()
 
-            ' WriteError is read only after Preset has run.
+            ' InputChanged is read only after Preset has run.
             Dim Response As Integer
-            If WriteError = True Then
+            If InputChanged = True Then
                 Dim msg(1) As String
                 msg(1) = Format("入力情報が変更されています。") + vbCrLf + vbCrLf
                 msg(1) = msg(1) + Format("Ok で処理を実行します。") + vbCrLf
@@ -300,7 +299,7 @@ Partial Public Class Form1
                                   MsgBoxStyle.OkCancel, "注意")
                 ' The flag is cleared before the answer is checked, so a second close attempt
                 ' after Cancel is not prompted again.
-                WriteError = False
+                InputChanged = False
                 ' 1 is MsgBoxResult.Ok. Any other answer cancels the close and skips Saving.
                 If Response <> 1 Then
                     e.Cancel = True
@@ -493,12 +492,12 @@ Partial Public Class Form1
     Private Sub MenuItem15_Click(ByVal sender As System.Object, _
                                  ByVal e As System.EventArgs) _
     Handles MenuItem15.Click
-        Dim File11 As String
-        File11 = Application.StartupPath + "\対数らせんの計算（SI単位）.CHM"
+        Dim HelpFile As String
+        HelpFile = Application.StartupPath + "\対数らせんの計算（SI単位）.CHM"
         ' Dir returns an empty string when the help file is missing. The user gets a message
         ' instead of the exception Process.Start would throw.
-        If Dir(File11, FileAttribute.Normal) <> "" Then
-            System.Diagnostics.Process.Start(File11)
+        If Dir(HelpFile, FileAttribute.Normal) <> "" Then
+            System.Diagnostics.Process.Start(HelpFile)
         Else
 
             Dim msg(1) As String

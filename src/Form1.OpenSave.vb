@@ -300,16 +300,16 @@ L0:     '---------------------
         End If
     End Sub
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click, MenuItem3.Click
-        ' Preset only sets WriteError to True. Each caller clears it after asking the user.
+        ' Preset only sets InputChanged to True. Each caller clears it after asking the user.
         Call Preset()
-        If WriteError Then
+        If InputChanged Then
             Dim res As MsgBoxResult
             Dim msg(1) As String
             msg(1) = Format("入力情報が変更されています。", "") & vbCrLf & vbCrLf
             msg(1) = msg(1) & Format("Ok で処理を実行します。", "") & vbCrLf
             msg(1) = msg(1) & Format("Cancel で処理を中止します。", "") & vbCrLf
             res = MsgBox(msg(1), CType(MsgBoxStyle.OkCancel + MsgBoxStyle.Exclamation, MsgBoxStyle), "注意")
-            WriteError = False
+            InputChanged = False
             If res <> MsgBoxResult.Ok Then
                 GoTo L0
             End If
@@ -328,7 +328,7 @@ L0:     '----------------------
             If D = 0 And A = 0 And U = 0 And C = 0 And Q = 0 And T = 0 And K = 0 And Q11 = 0 And L11 = 0 And L22 = 0 And R33 = 0 Then
                 GoTo L0
             End If
-            WriteError = True
+            InputChanged = True
         End If
 L0:     'End If
     End Sub
@@ -388,14 +388,14 @@ L0:     'End If
         End If
 
         Call Preset()
-        If WriteError Then
+        If InputChanged Then
             Dim res As MsgBoxResult
             Dim msg(1) As String
             msg(1) = Format("入力情報が変更されていますが、計算処理されていません。", "") & vbCrLf & vbCrLf
             msg(1) = msg(1) & Format("Ok で計算処理をしたあと、処理を実行します。", "") & vbCrLf
             msg(1) = msg(1) & Format("Cancel で処理を中止します。", "") & vbCrLf
             res = MsgBox(msg(1), CType(MsgBoxStyle.OkCancel + MsgBoxStyle.Exclamation, MsgBoxStyle), "注意")
-            WriteError = False
+            InputChanged = False
             If res <> MsgBoxResult.Ok Then
                 GoTo L0
             End If

@@ -229,9 +229,9 @@ Public Class Form8
         Call LoadingA()
         ' This flag opens the dialog on the System Configuration tab once, then is cleared so the
         ' next opening starts on the first tab.
-        If MForm8TabControl1SelectedIndex2 = True Then
+        If MForm8TabControl1SelectedIndex1 = True Then
             TabControl1.SelectedIndex = 1
-            MForm8TabControl1SelectedIndex2 = False
+            MForm8TabControl1SelectedIndex1 = False
         End If
 
 

@@ -16,7 +16,7 @@ Module Module1
     Public SlotValues(220) As Double, T_(50) As Double, E_(50) As Double
     Public Y_(50) As Double, G_(50) As Double, YR As Double
     Public MFO3A As Boolean, MKFO4 As Boolean, MFO6A As Boolean
-    Public MFO7A As Boolean, MFO9 As Boolean, MFO9F As Boolean, MForm8TabControl1SelectedIndex2 As Boolean, Mform6PRINT As Boolean
+    Public MFO7A As Boolean, MFO9 As Boolean, MFO9F As Boolean, MForm8TabControl1SelectedIndex1 As Boolean, Mform6PRINT As Boolean
     Public DefaultSettingX As Integer, DefaultSettingY As Integer, DIR00001 As String
     Public SavefileName001 As String, SAVEINI As String, DAYSFor As String
     Public UserID As String, KEY001 As String, KEY_(10) As String
