@@ -9,7 +9,7 @@ Partial Public Class Form4
     ''' side effects it shows both scroll bars and writes PrintX, PrintY, VXAX, VXAY and the
     ''' scroll fields.
     ''' </summary>
-    Private Sub GraphicGraphic(ByVal FTango As Graphics) '線を描く
+    Private Sub DrawDiagram(ByVal GRP As Graphics) '線を描く
 
         ' StrF centres the K label, and StrFLeft left-aligns the parameter block at E_(0).
         Dim StrF As StringFormat = New StringFormat()
@@ -35,7 +35,7 @@ Partial Public Class Form4
         Dim P_Fai(1) As Integer
         Dim P_Ksi(1) As Integer
         Dim I_FaiR, I_Ksi As Integer
-        Dim A_Fai, A_FaiX As Integer
+        Dim A_FaiX, A_FaiY As Integer
         Dim T_K, T_KsiDo, T_KyoriR, T_Fai As String
         Dim PK_W(1), PK_X(1), PK_Y(1), PK_Z(1), PK_AA(1), PK_CC(1) As Integer
         Dim P_KakuT(1) As Integer
@@ -46,11 +46,7 @@ Partial Public Class Form4
         Dim PδAB(1), PδBA(1) As Integer
         Dim T_δAB, T_δBA As String
 
-        ' GRP and FTango refer to the same object, so transforms set through either apply to
-        ' both.
-        Dim GRP As Graphics = FTango
-
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
 
         ' Every scale option runs identical statements. The axes are drawn through (XXX, YYY)
         ' whenever at least one option is checked and are skipped when none is. Their length
@@ -175,7 +171,7 @@ Partial Public Class Form4
         ' inclined face drawn next.
         Pt_S(0) = New Point(E_(49) * (SCAL + SCALPLUS) + XXX, Y_(49) * (SCAL + SCALPLUS) + YYY)
         Pt_S(1) = New Point(E_(50) * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) + YYY)
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.DrawLines(Pens.Red, Pt)
         GRP.DrawLines(Pens.Red, Pt1)
         GRP.DrawLines(Pens.Red, Pt2)
@@ -192,7 +188,7 @@ Partial Public Class Form4
         ' The polyline runs from E_(50) up to the apex and back down to E_(0). The face and
         ' the closing line are drawn as one stroke.
         Pt_KR(2) = New Point(E_(0) * (SCAL + SCALPLUS) + XXX, Y_(0) * (SCAL + SCALPLUS) + YYY)
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.DrawLines(Pens.Blue, Pt_KR)
 
         '屋根の場合
@@ -207,7 +203,7 @@ Partial Public Class Form4
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 3), Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY)
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 3), Y_(50) * (SCAL + SCALPLUS) + YYY)
             Pt_A(3) = New Point(E_(50) * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) + YYY)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
             'Lの寸法線を描く
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY)
@@ -215,7 +211,7 @@ Partial Public Class Form4
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3))
             Pt_A(2) = New Point(E_(0) * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3))
             Pt_A(3) = New Point(E_(0) * (SCAL + SCALPLUS) + XXX, Y_(0) * (SCAL + SCALPLUS) + YYY)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
             'L[2] の寸法線を描く
             ReDim Pt_A(2)
@@ -224,20 +220,20 @@ Partial Public Class Form4
             Pt_A(0) = New Point(XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2))
             Pt_A(1) = New Point(L22 * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2))
             Pt_A(2) = New Point(L22 * (SCAL + SCALPLUS) + XXX, YYY)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
             'L[1] の寸法線を描く
             Pt_A(0) = New Point(XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL - XYPLUS)
             Pt_A(1) = New Point(L11 * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL - XYPLUS)
             Pt_A(2) = New Point(L11 * (SCAL + SCALPLUS) + XXX, YYY)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
             ReDim Pt_A(1)
             ' This segment between L11 and L22 sits a fixed 25 units above YYY and is not
             ' multiplied by SCAL + SCALPLUS. The q label is centred on its midpoint.
             Pt_A(0) = New Point(L11 * (SCAL + SCALPLUS) + XXX, YYY - 25)
             Pt_A(1) = New Point(L22 * (SCAL + SCALPLUS) + XXX, YYY - 25)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             'Dの寸法線を描く
@@ -247,7 +243,7 @@ Partial Public Class Form4
             ' which prints Q, D and their product.
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL - XYPLUS, Y_(50) * (SCAL + SCALPLUS) - Q * D * (SCAL + SCALPLUS) + YYY)
             Pt_A(2) = New Point(XXX, Y_(50) * (SCAL + SCALPLUS) - Q * D * (SCAL + SCALPLUS) + YYY)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             'YRの線を描く
@@ -256,7 +252,7 @@ Partial Public Class Form4
             ' serves as a vertical gap here.
             Pt_A(1) = New Point(E_(RowNo) * (SCAL + SCALPLUS) + XXX, -(YR * (SCAL + SCALPLUS)) + YYY - XSCAL)
             Pt_A(2) = New Point(E_(RowNo) * (SCAL + SCALPLUS) + XXX, Y_(RowNo) * (SCAL + SCALPLUS) + YYY)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.DarkOrange, Pt_A)
 
             ' Arrowheads on the YR reference line are drawn only when the selected row is not
@@ -268,14 +264,14 @@ Partial Public Class Form4
                 ' left. The next one, at the selected point's x, points right.
                 Pt_A(1) = New Point(XXX, -(YR * (SCAL + SCALPLUS)) + YYY - XSCAL)
                 Pt_A(2) = New Point(XXX + YAM * 3, -(YR * (SCAL + SCALPLUS)) + YYY - YAM - XSCAL)
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawLines(Pens.DarkOrange, Pt_A)
 
                 'Y[0]の寸法線を書く
                 Pt_A(0) = New Point(E_(RowNo) * (SCAL + SCALPLUS) + XXX - YAM * 3, YYY - YR * (SCAL + SCALPLUS) + YAM - XSCAL)
                 Pt_A(1) = New Point(E_(RowNo) * (SCAL + SCALPLUS) + XXX, YYY - YR * (SCAL + SCALPLUS) - XSCAL)
                 Pt_A(2) = New Point(E_(RowNo) * (SCAL + SCALPLUS) + XXX - YAM * 3, YYY - YR * (SCAL + SCALPLUS) - YAM - XSCAL)
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawLines(Pens.DarkOrange, Pt_A)
             End If
 
@@ -285,14 +281,14 @@ Partial Public Class Form4
             ' rounded.
             PK_W(0) = E_(RowNo) * (SCAL + SCALPLUS) / 2 + XXX - GRP.MeasureString(T_K, FONTPG).Width / 2
             PK_W(1) = -(YR * (SCAL + SCALPLUS)) + YYY - XSCAL - GRP.MeasureString(T_K, FONTPG).Height
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawString(T_K, FONTPG, Brushes.DarkOrange, PK_W(0), PK_W(1))
 
             'XRの寸法線を描く
             Pt_A(0) = New Point(-(LR * (SCAL + SCALPLUS)) + XXX - XSCAL, YYY)
             Pt_A(1) = New Point(-(LR * (SCAL + SCALPLUS)) + XXX - XSCAL, Y_(RowNo) * (SCAL + SCALPLUS) + YYY)
             Pt_A(2) = New Point(E_(RowNo) * (SCAL + SCALPLUS) + XXX, Y_(RowNo) * (SCAL + SCALPLUS) + YYY)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.DarkOrange, Pt_A)
 
             ' Arrowheads on the XR reference line are drawn only when the selected row is not
@@ -302,14 +298,14 @@ Partial Public Class Form4
                 Pt_A(0) = New Point(-(LR * (SCAL + SCALPLUS)) + XXX - XSCAL + YAM, YYY + YAM * 3)
                 Pt_A(1) = New Point(-(LR * (SCAL + SCALPLUS)) + XXX - XSCAL, YYY)
                 Pt_A(2) = New Point(-(LR * (SCAL + SCALPLUS)) + XXX - XSCAL - YAM, YYY + YAM * 3)
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawLines(Pens.DarkOrange, Pt_A)
 
                 'Y(3)の寸法線を描く
                 Pt_A(0) = New Point(XXX - LR * (SCAL + SCALPLUS) + YAM - XSCAL, Y_(RowNo) * (SCAL + SCALPLUS) + YYY - YAM * 3)
                 Pt_A(1) = New Point(XXX - LR * (SCAL + SCALPLUS) - XSCAL, Y_(RowNo) * (SCAL + SCALPLUS) + YYY)
                 Pt_A(2) = New Point(XXX - LR * (SCAL + SCALPLUS) - YAM - XSCAL, Y_(RowNo) * (SCAL + SCALPLUS) + YYY - YAM * 3)
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawLines(Pens.DarkOrange, Pt_A)
             End If
 
@@ -319,7 +315,7 @@ Partial Public Class Form4
             ' Adding half the width to the midpoint y centres it vertically.
             PK_X(0) = XXX - LR * (SCAL + SCALPLUS) - XSCAL - GRP.MeasureString(T_K, FONTPG).Height
             PK_X(1) = Y_(RowNo) * (SCAL + SCALPLUS) / 2 + YYY + GRP.MeasureString(T_K, FONTPG).Width / 2
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             ' Translating first makes the rotation pivot on the label's anchor rather than on
             ' the drawing origin.
             GRP.TranslateTransform(PK_X(0), PK_X(1))
@@ -335,7 +331,7 @@ Partial Public Class Form4
             ' This line runs from the apex to the selected point. It is labelled with
             ' G_(RowNo) further down.
             Pt_KR(1) = New Point(E_(RowNo) * (SCAL + SCALPLUS) + XXX, Y_(RowNo) * (SCAL + SCALPLUS) + YYY)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.DarkOrange, Pt_KR)
 
             'φ O[1] の寸法線を描く
@@ -345,7 +341,7 @@ Partial Public Class Form4
             ' its arrowheads share the same rounded angles.
             I_FaiR = A
             I_Ksi = T_(RowNo)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             ' DrawArc takes the bounding box of the ellipse, so a 10 * XSCAL by 10 * YSCAL box
             ' centred on the apex gives radii of 5 * XSCAL and 5 * YSCAL. The start and sweep
             ' come from the Integer copies I_FaiR and I_Ksi, so any fraction in A or T_(RowNo)
@@ -360,7 +356,7 @@ Partial Public Class Form4
             ' positive angles turn clockwise, as they do for DrawArc.
             P_Ksi(0) = P_Fai(0) + XSCAL * 5 * Math.Cos(Math.PI * (A + T_(RowNo) / 2) / 180)
             P_Ksi(1) = P_Fai(1) + YSCAL * 5 * Math.Sin(Math.PI * (A + T_(RowNo) / 2) / 180)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.TranslateTransform(P_Ksi(0), P_Ksi(1))
             ' The rotation works out to A + T_(RowNo)/2 - 90 degrees, which turns the text so
             ' its baseline is perpendicular to the arc's mid-angle radius. Example: A = 30 and
@@ -383,7 +379,7 @@ Partial Public Class Form4
                 P_KakiFai(0) = New Point(XSCAL * 5 + YAM, YAM * 3)
                 P_KakiFai(1) = New Point(XSCAL * 5, 0)
                 P_KakiFai(2) = New Point(XSCAL * 5 - YAM, YAM * 3)
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.TranslateTransform(P_Fai(0), P_Fai(1))
                 GRP.RotateTransform(I_FaiR)
                 GRP.DrawLines(Pens.DarkOrange, P_KakiFai)
@@ -395,7 +391,7 @@ Partial Public Class Form4
                 P_KakiKsi(0) = New Point(XSCAL * 5 + YAM, 0 - YAM * 3)
                 P_KakiKsi(1) = New Point(XSCAL * 5, 0)
                 P_KakiKsi(2) = New Point(XSCAL * 5 - YAM, 0 - YAM * 3)
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.TranslateTransform(P_Fai(0), P_Fai(1))
                 GRP.RotateTransform(I_FaiR + I_Ksi)
                 GRP.DrawLines(Pens.DarkOrange, P_KakiKsi)
@@ -406,7 +402,7 @@ Partial Public Class Form4
             T_KyoriR = "R=" & Format(G_(RowNo), "##0.##0") & "m"
             P_Kyori(0) = E_(RowNo) * (SCAL + SCALPLUS) + XXX
             P_Kyori(1) = Y_(RowNo) * (SCAL + SCALPLUS) + YYY
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.TranslateTransform(P_Kyori(0), P_Kyori(1))
             ' The label is rotated by T_(RowNo) + A, the angle at which the I゜ arc ends. It is
             ' drawn at minus its width minus 5 and minus its height, so the text ends 5 units
@@ -426,14 +422,14 @@ Partial Public Class Form4
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2), Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY)
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2), Y_(50) * (SCAL + SCALPLUS) + YYY)
             Pt_A(3) = New Point(E_(50) * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) + YYY)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
             'Lの寸法線を描く
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2))
             Pt_A(2) = New Point(E_(0) * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2))
             Pt_A(3) = New Point(E_(0) * (SCAL + SCALPLUS) + XXX, Y_(0) * (SCAL + SCALPLUS) + YYY)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             'L[2] の寸法線を描く
@@ -441,18 +437,18 @@ Partial Public Class Form4
             Pt_A(0) = New Point(XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL - XYPLUS)
             Pt_A(1) = New Point(L22 * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL - XYPLUS)
             Pt_A(2) = New Point(L22 * (SCAL + SCALPLUS) + XXX, YYY)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
             'L[1] の寸法線を描く
             Pt_A(0) = New Point(XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL)
             Pt_A(1) = New Point(L11 * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL)
             Pt_A(2) = New Point(L11 * (SCAL + SCALPLUS) + XXX, YYY)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
             ReDim Pt_A(1)
             Pt_A(0) = New Point(L11 * (SCAL + SCALPLUS) + XXX, YYY - 25)
             Pt_A(1) = New Point(L22 * (SCAL + SCALPLUS) + XXX, YYY - 25)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             'Dの寸法線を描く
@@ -462,19 +458,19 @@ Partial Public Class Form4
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL, Y_(50) * (SCAL + SCALPLUS) + YYY)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL, Y_(50) * (SCAL + SCALPLUS) - Q * D * (SCAL + SCALPLUS) + YYY)
             Pt_A(2) = New Point(XXX, Y_(50) * (SCAL + SCALPLUS) - Q * D * (SCAL + SCALPLUS) + YYY)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
         End If
         'φ O の寸法線を描く
-        A_Fai = E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX
-        A_FaiX = Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY
+        A_FaiX = E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX
+        A_FaiY = Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY
         I_Fai = A
         I_Keisu = I
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         ' The arc is centred on the apex with radius 2 * XSCAL, starting at A and sweeping I,
         ' both rounded to Integer. The same I_Fai and I_Keisu rotate the arrowheads further
         ' down, which keeps them on the arc's ends.
-        GRP.DrawArc(Pens.Black, A_Fai - XSCAL * 2, A_FaiX - YSCAL * 2, XSCAL * 4, YSCAL * 4, I_Fai, I_Keisu)
+        GRP.DrawArc(Pens.Black, A_FaiX - XSCAL * 2, A_FaiY - YSCAL * 2, XSCAL * 4, YSCAL * 4, I_Fai, I_Keisu)
         '寸法線
         If MKF4 = True Then
             'LRの寸法を書く
@@ -483,25 +479,25 @@ Partial Public Class Form4
             ' apex at 60 and XXX at 300 give 180, minus half the text width.
             PK_W(0) = (E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX + XXX) / 2 - GRP.MeasureString(T_K, FONTPG).Width / 2
             PK_W(1) = Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3) - GRP.MeasureString(T_K, FONTPG).Height
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawString(T_K, FONTPG, Brushes.Black, PK_W(0), PK_W(1))
 
             T_K = "L=" & Format(L, "##0.##0") & "m"
             PK_W(0) = (E_(0) * (SCAL + SCALPLUS) + XXX + XXX) / 2 - GRP.MeasureString(T_K, FONTPG).Width / 2
             PK_W(1) = Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3) - GRP.MeasureString(T_K, FONTPG).Height
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawString(T_K, FONTPG, Brushes.Black, PK_W(0), PK_W(1))
 
             T_K = "L[2]=" & Format(L22, "##0.##0") & "m"
             PK_W(0) = (L22 * (SCAL + SCALPLUS) + XXX + XXX) / 2 - GRP.MeasureString(T_K, FONTPG).Width / 2
             PK_W(1) = Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) - GRP.MeasureString(T_K, FONTPG).Height
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawString(T_K, FONTPG, Brushes.Black, PK_W(0), PK_W(1))
 
             T_K = "L[1]=" & Format(L11, "##0.##0") & "m"
             PK_W(0) = (L11 * (SCAL + SCALPLUS) + XXX + XXX) / 2 - GRP.MeasureString(T_K, FONTPG).Width / 2
             PK_W(1) = Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL - XYPLUS - GRP.MeasureString(T_K, FONTPG).Height
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawString(T_K, FONTPG, Brushes.Black, PK_W(0), PK_W(1))
 
             'q の表示
@@ -527,11 +523,11 @@ Partial Public Class Form4
                 PK_Yr(2) = New Point(PK_Z(0), PK_Z(1))
                 PK_Yr(3) = New Point(PK_AA(0), PK_AA(1))
                 PK_Yr(4) = New Point(PK_CC(0), PK_CC(1))
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawLines(Pens.Black, PK_Yr)
                 GRP.DrawString(T_K, FONTPG, Brushes.Black, PK_W(0), PK_W(1))
             Else
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawString(T_K, FONTPG, Brushes.Black, PK_W(0), PK_W(1))
             End If
             'D の寸法線を描く
@@ -540,7 +536,7 @@ Partial Public Class Form4
             ' The label is centred between the Y_(50) level and YYY. Subtracting its height on
             ' x keeps the rotated text left of the dimension line.
             PK_W(1) = (Y_(50) * (SCAL + SCALPLUS) + YYY + YYY) / 2 + GRP.MeasureString(T_K, FONTPG).Width / 2
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.TranslateTransform(PK_W(0), PK_W(1))
             GRP.RotateTransform(-90)
             GRP.DrawString(T_K, FONTPG, Brushes.Black, 0, 0)
@@ -550,7 +546,7 @@ Partial Public Class Form4
             T_K = "YR=" & Format(YR, "##0.##0") & "m"
             PK_W(0) = E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 3) - GRP.MeasureString(T_K, FONTPG).Height
             PK_W(1) = (Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY + YYY) / 2 + GRP.MeasureString(T_K, FONTPG).Width / 2
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.TranslateTransform(PK_W(0), PK_W(1))
             GRP.RotateTransform(-90)
             GRP.DrawString(T_K, FONTPG, Brushes.Black, 0, 0)
@@ -562,7 +558,7 @@ Partial Public Class Form4
             ' The text is centred vertically between the Y_(50) level and the level Q * D
             ' above it, which is the midpoint of the D dimension line.
             PK_Y(1) = (Y_(50) * (SCAL + SCALPLUS) + YYY + (Y_(50) * (SCAL + SCALPLUS) - Q * D * (SCAL + SCALPLUS) + YYY)) / 2 + GRP.MeasureString(T_K, FONTPG).Width / 2
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.TranslateTransform(PK_Y(0), PK_Y(1))
             GRP.RotateTransform(-90)
             GRP.DrawString(T_K, FONTPG, Brushes.Black, 0, 0)
@@ -572,25 +568,25 @@ Partial Public Class Form4
             T_K = "LR=" & Format(LR, "##0.##0") & "m"
             PK_W(0) = (E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX + XXX) / 2 - GRP.MeasureString(T_K, FONTPG).Width / 2
             PK_W(1) = Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) - GRP.MeasureString(T_K, FONTPG).Height
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawString(T_K, FONTPG, Brushes.Black, PK_W(0), PK_W(1))
 
             T_K = "L=" & Format(L, "##0.##0") & "m"
             PK_W(0) = (E_(0) * (SCAL + SCALPLUS) + XXX + XXX) / 2 - GRP.MeasureString(T_K, FONTPG).Width / 2
             PK_W(1) = Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) - GRP.MeasureString(T_K, FONTPG).Height
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawString(T_K, FONTPG, Brushes.Black, PK_W(0), PK_W(1))
 
             T_K = "L[2]=" & Format(L22, "##0.##0") & "m"
             PK_W(0) = (L22 * (SCAL + SCALPLUS) + XXX + XXX) / 2 - GRP.MeasureString(T_K, FONTPG).Width / 2
             PK_W(1) = Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS) - GRP.MeasureString(T_K, FONTPG).Height
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawString(T_K, FONTPG, Brushes.Black, PK_W(0), PK_W(1))
 
             T_K = "L[1]=" & Format(L11, "##0.##0") & "m"
             PK_W(0) = (L11 * (SCAL + SCALPLUS) + XXX + XXX) / 2 - GRP.MeasureString(T_K, FONTPG).Width / 2
             PK_W(1) = Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL - GRP.MeasureString(T_K, FONTPG).Height
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawString(T_K, FONTPG, Brushes.Black, PK_W(0), PK_W(1))
 
             'q の表示
@@ -613,18 +609,18 @@ Partial Public Class Form4
                 PK_Yr(2) = New Point(PK_Z(0), PK_Z(1))
                 PK_Yr(3) = New Point(PK_AA(0), PK_AA(1))
                 PK_Yr(4) = New Point(PK_CC(0), PK_CC(1))
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawLines(Pens.Black, PK_Yr)
                 GRP.DrawString(T_K, FONTPG, Brushes.Black, PK_W(0), PK_W(1))
             Else
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawString(T_K, FONTPG, Brushes.Black, PK_W(0), PK_W(1))
             End If
             'D の寸法線を描く
             T_K = "D=" & Format(D, "##0.##0") & "m"
             PK_W(0) = E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2) - GRP.MeasureString(T_K, FONTPG).Height
             PK_W(1) = (Y_(50) * (SCAL + SCALPLUS) + YYY + YYY) / 2 + GRP.MeasureString(T_K, FONTPG).Width / 2
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.TranslateTransform(PK_W(0), PK_W(1))
             GRP.RotateTransform(-90)
             GRP.DrawString(T_K, FONTPG, Brushes.Black, 0, 0)
@@ -634,7 +630,7 @@ Partial Public Class Form4
             T_K = "YR=" & Format(YR, "##0.##0") & "m"
             PK_W(0) = E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2) - GRP.MeasureString(T_K, FONTPG).Height
             PK_W(1) = (Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY + YYY) / 2 + GRP.MeasureString(T_K, FONTPG).Width / 2
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.TranslateTransform(PK_W(0), PK_W(1))
             GRP.RotateTransform(-90)
             GRP.DrawString(T_K, FONTPG, Brushes.Black, 0, 0)
@@ -644,7 +640,7 @@ Partial Public Class Form4
             T_K = "ma X D=" & Format(Q, "##0.##0") & "X" & Format(D, "##0.##0") & vbCrLf & "         =" & Format(Q * D, "##0.##0") & "m"
             PK_Y(0) = E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL - GRP.MeasureString(T_K, FONTPG).Height
             PK_Y(1) = (Y_(50) * (SCAL + SCALPLUS) + YYY + (Y_(50) * (SCAL + SCALPLUS) - Q * D * (SCAL + SCALPLUS) + YYY)) / 2 + GRP.MeasureString(T_K, FONTPG).Width / 2
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.TranslateTransform(PK_Y(0), PK_Y(1))
             GRP.RotateTransform(-90)
             GRP.DrawString(T_K, FONTPG, Brushes.Black, 0, 0)
@@ -654,9 +650,9 @@ Partial Public Class Form4
         T_KsiDo = "I=" & Format(I, "##0.##0") & "度"
         ' This uses the same mid-angle placement as the I゜ label, at radius 2 * XSCAL about
         ' the apex. Example: A = 30 and I = 60 put it at 60 degrees.
-        P_Ksi(0) = A_Fai + XSCAL * 2 * Math.Cos(Math.PI * (A + I / 2) / 180)
-        P_Ksi(1) = A_FaiX + YSCAL * 2 * Math.Sin(Math.PI * (A + I / 2) / 180)
-        ScaleTrans(FTango)
+        P_Ksi(0) = A_FaiX + XSCAL * 2 * Math.Cos(Math.PI * (A + I / 2) / 180)
+        P_Ksi(1) = A_FaiY + YSCAL * 2 * Math.Sin(Math.PI * (A + I / 2) / 180)
+        ScaleTrans(GRP)
         GRP.TranslateTransform(P_Ksi(0), P_Ksi(1))
         GRP.RotateTransform(-(90 - (A + I) + I / 2))
         GRP.DrawString(T_KsiDo, FONTPG, Brushes.Black, 0 - GRP.MeasureString(T_KsiDo, FONTPG).Width / 2, 0 - GRP.MeasureString(T_KsiDo, FONTPG).Height - 6)
@@ -671,61 +667,61 @@ Partial Public Class Form4
             ' line was drawn.
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 3), Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY)
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 3) + YAM, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY + YAM * 3)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 3) - YAM, Y_(50) * (SCAL + SCALPLUS) + YYY - YAM * 3)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 3), Y_(50) * (SCAL + SCALPLUS) + YYY)
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 3) + YAM, Y_(50) * (SCAL + SCALPLUS) + YYY - YAM * 3)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 3) + YAM, YYY + YAM * 3)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 3), YYY)
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 3) - YAM, YYY + YAM * 3)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 3) + YAM, YYY - YAM * 3)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 3), YYY)
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 3) - YAM, YYY - YAM * 3)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL - XYPLUS + YAM, Y_(50) * (SCAL + SCALPLUS) + YYY - YAM * 3)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL - XYPLUS, Y_(50) * (SCAL + SCALPLUS) + YYY)
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL - XYPLUS - YAM, Y_(50) * (SCAL + SCALPLUS) + YYY - YAM * 3)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL - XYPLUS + YAM, Y_(50) * (SCAL + SCALPLUS) - Q * D * (SCAL + SCALPLUS) + YYY + YAM * 3)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL - XYPLUS, Y_(50) * (SCAL + SCALPLUS) - Q * D * (SCAL + SCALPLUS) + YYY)
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL - XYPLUS - YAM, Y_(50) * (SCAL + SCALPLUS) - Q * D * (SCAL + SCALPLUS) + YYY + YAM * 3)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3) + YAM)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3))
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3) - YAM)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(E_(0) * (SCAL + SCALPLUS) + XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3) + YAM)
             Pt_A(1) = New Point(E_(0) * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3))
             Pt_A(2) = New Point(E_(0) * (SCAL + SCALPLUS) + XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3) - YAM)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3) + YAM)
             Pt_A(1) = New Point(XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3))
             Pt_A(2) = New Point(XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3) - YAM)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3) + YAM)
             Pt_A(1) = New Point(XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3))
             Pt_A(2) = New Point(XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 3) - YAM)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             ' The L[2] and L[1] arrowheads are skipped when the length is zero, since both
@@ -734,13 +730,13 @@ Partial Public Class Form4
                 Pt_A(0) = New Point(XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) + YAM)
                 Pt_A(1) = New Point(XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2))
                 Pt_A(2) = New Point(XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) - YAM)
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawLines(Pens.Black, Pt_A)
 
                 Pt_A(0) = New Point(L22 * (SCAL + SCALPLUS) + XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) + YAM)
                 Pt_A(1) = New Point(L22 * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2))
                 Pt_A(2) = New Point(L22 * (SCAL + SCALPLUS) + XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) - YAM)
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawLines(Pens.Black, Pt_A)
             End If
 
@@ -748,13 +744,13 @@ Partial Public Class Form4
                 Pt_A(0) = New Point(XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL - XYPLUS + YAM)
                 Pt_A(1) = New Point(XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL - XYPLUS)
                 Pt_A(2) = New Point(XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL - XYPLUS - YAM)
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawLines(Pens.Black, Pt_A)
 
                 Pt_A(0) = New Point(L11 * (SCAL + SCALPLUS) + XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL - XYPLUS + YAM)
                 Pt_A(1) = New Point(L11 * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL - XYPLUS)
                 Pt_A(2) = New Point(L11 * (SCAL + SCALPLUS) + XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL - XYPLUS - YAM)
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawLines(Pens.Black, Pt_A)
             End If
 
@@ -764,74 +760,74 @@ Partial Public Class Form4
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2) - YAM, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY + YAM * 3)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2), Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY)
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2) + YAM, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY + YAM * 3)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2) - YAM, Y_(50) * (SCAL + SCALPLUS) + YYY - YAM * 3)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2), Y_(50) * (SCAL + SCALPLUS) + YYY)
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2) + YAM, Y_(50) * (SCAL + SCALPLUS) + YYY - YAM * 3)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2) + YAM, YYY + YAM * 3)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2), YYY)
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2) - YAM, YYY + YAM * 3)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2) + YAM, YYY - YAM * 3)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2), YYY)
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - (XSCAL + XYPLUS * 2) - YAM, YYY - YAM * 3)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL + YAM, Y_(50) * (SCAL + SCALPLUS) + YYY - YAM * 3)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL, Y_(50) * (SCAL + SCALPLUS) + YYY)
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL - YAM, Y_(50) * (SCAL + SCALPLUS) + YYY - YAM * 3)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL + YAM, Y_(50) * (SCAL + SCALPLUS) - Q * D * (SCAL + SCALPLUS) + YYY + YAM * 3)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL, Y_(50) * (SCAL + SCALPLUS) - Q * D * (SCAL + SCALPLUS) + YYY)
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX - XSCAL - YAM, Y_(50) * (SCAL + SCALPLUS) - Q * D * (SCAL + SCALPLUS) + YYY + YAM * 3)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) + YAM)
             Pt_A(1) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2))
             Pt_A(2) = New Point(E_(50) * (SCAL + SCALPLUS) - LR * (SCAL + SCALPLUS) + XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) - YAM)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(E_(0) * (SCAL + SCALPLUS) + XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) + YAM)
             Pt_A(1) = New Point(E_(0) * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2))
             Pt_A(2) = New Point(E_(0) * (SCAL + SCALPLUS) + XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) - YAM)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) + YAM)
             Pt_A(1) = New Point(XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2))
             Pt_A(2) = New Point(XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) - YAM)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             Pt_A(0) = New Point(XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) + YAM)
             Pt_A(1) = New Point(XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2))
             Pt_A(2) = New Point(XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS * 2) - YAM)
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawLines(Pens.Black, Pt_A)
 
             If L22 <> 0 Then
                 Pt_A(0) = New Point(XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS) + YAM)
                 Pt_A(1) = New Point(XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS))
                 Pt_A(2) = New Point(XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS) - YAM)
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawLines(Pens.Black, Pt_A)
 
                 Pt_A(0) = New Point(L22 * (SCAL + SCALPLUS) + XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS) + YAM)
                 Pt_A(1) = New Point(L22 * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS))
                 Pt_A(2) = New Point(L22 * (SCAL + SCALPLUS) + XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - (YSCAL + XYPLUS) - YAM)
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawLines(Pens.Black, Pt_A)
             End If
 
@@ -839,13 +835,13 @@ Partial Public Class Form4
                 Pt_A(0) = New Point(XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL + YAM)
                 Pt_A(1) = New Point(XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL)
                 Pt_A(2) = New Point(XXX + YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL - YAM)
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawLines(Pens.Black, Pt_A)
 
                 Pt_A(0) = New Point(L11 * (SCAL + SCALPLUS) + XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL + YAM)
                 Pt_A(1) = New Point(L11 * (SCAL + SCALPLUS) + XXX, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL)
                 Pt_A(2) = New Point(L11 * (SCAL + SCALPLUS) + XXX - YAM * 3, Y_(50) * (SCAL + SCALPLUS) - YR * (SCAL + SCALPLUS) - D * (SCAL + SCALPLUS) + YYY - YSCAL - YAM)
-                ScaleTrans(FTango)
+                ScaleTrans(GRP)
                 GRP.DrawLines(Pens.Black, Pt_A)
             End If
 
@@ -854,8 +850,8 @@ Partial Public Class Form4
         Pt_A(0) = New Point(XSCAL * 2 + YAM, YAM * 3)
         Pt_A(1) = New Point(XSCAL * 2, 0)
         Pt_A(2) = New Point(XSCAL * 2 - YAM, YAM * 3)
-        ScaleTrans(FTango)
-        GRP.TranslateTransform(A_Fai, A_FaiX)
+        ScaleTrans(GRP)
+        GRP.TranslateTransform(A_FaiX, A_FaiY)
         GRP.RotateTransform(I_Fai)
         GRP.DrawLines(Pens.Black, Pt_A)
         GRP.ResetTransform()
@@ -863,8 +859,8 @@ Partial Public Class Form4
         Pt_B(0) = New Point(XSCAL * 2 + YAM, 0 - YAM * 3)
         Pt_B(1) = New Point(XSCAL * 2, 0)
         Pt_B(2) = New Point(XSCAL * 2 - YAM, 0 - YAM * 3)
-        ScaleTrans(FTango)
-        GRP.TranslateTransform(A_Fai, A_FaiX)
+        ScaleTrans(GRP)
+        GRP.TranslateTransform(A_FaiX, A_FaiY)
         GRP.RotateTransform(I_Fai + I_Keisu)
         GRP.DrawLines(Pens.Black, Pt_B)
         GRP.ResetTransform()
@@ -872,7 +868,7 @@ Partial Public Class Form4
         'φ の寸法線を描く
         P_Fai(0) = E_(0) * (SCAL + SCALPLUS) + XXX
         P_Fai(1) = Y_(0) * (SCAL + SCALPLUS) + YYY
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         ' The φ arc about E_(0) starts at -180, pointing left along the horizontal. A positive
         ' sweep turns clockwise on screen, which is upward.
         GRP.DrawArc(Pens.Black, P_Fai(0) - XSCAL * 2, P_Fai(1) - YSCAL * 2, XSCAL * 4, YSCAL * 4, -180, I_Fai)
@@ -886,7 +882,7 @@ Partial Public Class Form4
         Pt_A(0) = New Point(XSCAL * 2 + YAM, YAM * 3)
         Pt_A(1) = New Point(XSCAL * 2, 0)
         Pt_A(2) = New Point(XSCAL * 2 - YAM, YAM * 3)
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.TranslateTransform(P_Fai(0), P_Fai(1))
         ' Rotating by 180 flips the local arrowhead so its tip lands on the arc's start at the
         ' left horizontal.
@@ -897,7 +893,7 @@ Partial Public Class Form4
         Pt_B(0) = New Point(XSCAL * 2 + YAM, 0 - YAM * 3)
         Pt_B(1) = New Point(XSCAL * 2, 0)
         Pt_B(2) = New Point(XSCAL * 2 - YAM, 0 - YAM * 3)
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.TranslateTransform(P_Fai(0), P_Fai(1))
         GRP.RotateTransform(I_Fai + 180)
         GRP.DrawLines(Pens.Black, Pt_B)
@@ -913,7 +909,7 @@ Kone:
         ' height, so its lower-right corner rests on that point.
         P_KakuT(0) = P_Fai(0) + XSCAL * 2 * Math.Cos(Math.PI * (A / 2 + 180) / 180) - GRP.MeasureString(T_Fai, FONTPG).Width
         P_KakuT(1) = P_Fai(1) + YSCAL * 2 * Math.Sin(Math.PI * (A / 2 + 180) / 180) - GRP.MeasureString(T_Fai, FONTPG).Height
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.DrawString(T_Fai, FONTPG, Brushes.Black, P_KakuT(0), P_KakuT(1))
 
 Kone1:
@@ -934,8 +930,8 @@ Kone1:
         P_Kakime(13) = 0 + YSCAL * 3 * Math.Cos(Math.PI * (I / 2) / 180) + YAM * 3
         P_Kakime(14) = 0 + XSCAL * 3 * Math.Sin(Math.PI * (I / 2) / 180) - YAM * 6
         P_Kakime(15) = 0 + YSCAL * 3 * Math.Cos(Math.PI * (I / 2) / 180) - YAM * 3
-        ScaleTrans(FTango)
-        GRP.TranslateTransform(A_Fai, A_FaiX)
+        ScaleTrans(GRP)
+        GRP.TranslateTransform(A_FaiX, A_FaiY)
         GRP.RotateTransform(-(90 - (A + I) + I / 2))
         GRP.DrawArc(Pens.Black, P_Kakime(0), P_Kakime(1), YAM * 6, YAM * 6, 90, 90)
         GRP.DrawLine(Pens.Black, P_Kakime(2), P_Kakime(3), P_Kakime(4), P_Kakime(5))
@@ -950,9 +946,9 @@ Kone1:
         ' The K label sits just beyond the brace, at radius 3*XSCAL + 3*YAM along A + I/2. It
         ' uses the brace's rotation and is centred by StrF. Format "#0" shows K as a whole
         ' number.
-        PMK(0) = A_Fai + (XSCAL * 3 + YAM * 3) * Math.Cos(Math.PI * (A + I / 2) / 180)
-        PMK(1) = A_FaiX + (YSCAL * 3 + YAM * 3) * Math.Sin(Math.PI * (A + I / 2) / 180)
-        ScaleTrans(FTango)
+        PMK(0) = A_FaiX + (XSCAL * 3 + YAM * 3) * Math.Cos(Math.PI * (A + I / 2) / 180)
+        PMK(1) = A_FaiY + (YSCAL * 3 + YAM * 3) * Math.Sin(Math.PI * (A + I / 2) / 180)
+        ScaleTrans(GRP)
         GRP.TranslateTransform(PMK(0), PMK(1))
         GRP.RotateTransform(-(90 - (A + I) + I / 2))
         GRP.DrawString(T_K, FONTPG, Brushes.Black, 0, 0, StrF)
@@ -964,7 +960,7 @@ Kone1:
         I_θ = T
         PθA_X = XXX
         PθA_Y = Y_(50) * (SCAL + SCALPLUS) - Q * D * (SCAL + SCALPLUS) + YYY
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.DrawArc(Pens.Black, PθA_X - XSCAL * 2, PθA_Y - YSCAL * 2, XSCAL * 4, YSCAL * 4, -180 - I_θ, I_θ)
 
         ' At most one of the two arrowhead blocks runs. T > 0 and T < 0 mirror the wings, and
@@ -975,7 +971,7 @@ Kone1:
         Pt_A(0) = New Point(XSCAL * 2 + YAM, YAM * 3)
         Pt_A(1) = New Point(XSCAL * 2, 0)
         Pt_A(2) = New Point(XSCAL * 2 - YAM, YAM * 3)
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.TranslateTransform(PθA_X, PθA_Y)
         GRP.RotateTransform(180 - I_θ)
         GRP.DrawLines(Pens.Black, Pt_A)
@@ -984,7 +980,7 @@ Kone1:
         Pt_B(0) = New Point(XSCAL * 2 + YAM, 0 - YAM * 3)
         Pt_B(1) = New Point(XSCAL * 2, 0)
         Pt_B(2) = New Point(XSCAL * 2 - YAM, 0 - YAM * 3)
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.TranslateTransform(PθA_X, PθA_Y)
         GRP.RotateTransform(180)
         GRP.DrawLines(Pens.Black, Pt_B)
@@ -996,7 +992,7 @@ Nexθ1:
         Pt_B(0) = New Point(XSCAL * 2 + YAM, 0 - YAM * 3)
         Pt_B(1) = New Point(XSCAL * 2, 0)
         Pt_B(2) = New Point(XSCAL * 2 - YAM, 0 - YAM * 3)
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.TranslateTransform(PθA_X, PθA_Y)
         GRP.RotateTransform(180 - I_θ)
         GRP.DrawLines(Pens.Black, Pt_B)
@@ -1004,7 +1000,7 @@ Nexθ1:
         Pt_A(0) = New Point(XSCAL * 2 + YAM, YAM * 3)
         Pt_A(1) = New Point(XSCAL * 2, 0)
         Pt_A(2) = New Point(XSCAL * 2 - YAM, YAM * 3)
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.TranslateTransform(PθA_X, PθA_Y)
         GRP.RotateTransform(180)
         GRP.DrawLines(Pens.Black, Pt_A)
@@ -1016,7 +1012,7 @@ Nexθ2:
         T_δAB = "δ"
         PδAB(0) = PθA_X - XSCAL * 2 * Math.Cos(Math.PI * (180 - T / 2) / 180)
         PδAB(1) = PθA_Y + YSCAL * 2 * Math.Sin(Math.PI * (180 - T / 2) / 180)
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         ' The δ label is placed its own width to the left of the arc. For positive δ it sits
         ' above the horizontal, and for negative δ it sits below, offset by its height.
         GRP.DrawString(T_δAB, FONTPG, Brushes.Black, PθA_X - XSCAL * 2 - GRP.MeasureString(T_δAB, FONTPG).Width, PθA_Y - GRP.MeasureString(T_δAB, FONTPG).Height)
@@ -1027,7 +1023,7 @@ Nexθ3:
         T_δBA = "δ"
         PδBA(0) = PθA_X - XSCAL * 2 * Math.Cos(Math.PI * (180 - T / 2) / 180)
         PδBA(1) = PθA_Y + YSCAL * 2 * Math.Sin(Math.PI * (180 - T / 2) / 180)
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.DrawString(T_δBA, FONTPG, Brushes.Black, PθA_X - XSCAL * 2 - GRP.MeasureString(T_δBA, FONTPG).Width, PθA_Y + GRP.MeasureString(T_δBA, FONTPG).Height)
 Nexθ4:
         'Pの表示
@@ -1038,7 +1034,7 @@ Nexθ4:
         ' arc. Its length, 2*XSCAL (2*YSCAL on y) plus the label width, is enough to carry the
         ' label.
         Pt_Cr(1) = New Point(PθA_X + (XSCAL * 2 + GRP.MeasureString(T_PA, FONTPG).Width) * Math.Cos(Math.PI * (180 - T) / 180), PθA_Y + (YSCAL * 2 + GRP.MeasureString(T_PA, FONTPG).Width) * Math.Sin(Math.PI * (180 - T) / 180))
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.DrawLines(Pens.Black, Pt_Cr)
         If T >= 0 Then
             ' The anchor stands half an XSCAL back from the line's end. The rotation of -T
@@ -1047,7 +1043,7 @@ Nexθ4:
             P_T1(0) = PθA_X + (XSCAL * 2 + GRP.MeasureString(T_PA, FONTPG).Width - XSCAL / 2) * Math.Cos(Math.PI * (180 - T) / 180)
             P_T1(1) = PθA_Y + (YSCAL * 2 + GRP.MeasureString(T_PA, FONTPG).Width - YSCAL / 2) * Math.Sin(Math.PI * (180 - T) / 180)
 
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.TranslateTransform(P_T1(0), P_T1(1))
             GRP.RotateTransform(0 - I_θ)
             GRP.DrawString(T_PA, FONTPG, Brushes.Black, 0, 0)
@@ -1063,7 +1059,7 @@ Nexθ4:
         P_T1(0) = PθA_X + (XSCAL * 2 + GRP.MeasureString(T_PA, FONTPG).Width - XSCAL / 2) * Math.Cos(Math.PI * (180 - T) / 180)
         P_T1(1) = PθA_Y + (YSCAL * 2 + GRP.MeasureString(T_PA, FONTPG).Width - YSCAL / 2 + GRP.MeasureString(T_PA, FONTPG).Height) * Math.Sin(Math.PI * (180 - T) / 180)
 
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.TranslateTransform(P_T1(0), P_T1(1))
         GRP.RotateTransform(0 - I_θ)
         GRP.DrawString(T_PA, FONTPG, Brushes.Black, 0, 0)
@@ -1080,7 +1076,7 @@ Nexθ6:
         ' of them use T_PQFai's height, so the spacing stays even however the other strings
         ' measure.
         PQFai(1) = Y_(50) * (SCAL + SCALPLUS) + YYY - GRP.MeasureString(T_PQFai, FONTPG).Height * 5.5
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.DrawString(T_PQFai, FONTPG, Brushes.Black, PQFai(0), PQFai(1), StrFLeft)
         'γ の表示
         Dim PMoku(1) As Integer
@@ -1088,7 +1084,7 @@ Nexθ6:
         T_PMoku = "γ=" & Format(U, "##0.##0") & "kN/㎥"
         PMoku(0) = E_(0) * (SCAL + SCALPLUS) + XXX
         PMoku(1) = Y_(50) * (SCAL + SCALPLUS) + YYY - GRP.MeasureString(T_PQFai, FONTPG).Height * 4
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.DrawString(T_PMoku, FONTPG, Brushes.Black, PMoku(0), PMoku(1), StrFLeft)
         'C の表示
         Dim PC(1) As Integer
@@ -1096,16 +1092,16 @@ Nexθ6:
         T_PC = "C =" & Format(C, "##0.##0") & "kN/㎡"
         PC(0) = E_(0) * (SCAL + SCALPLUS) + XXX
         PC(1) = Y_(50) * (SCAL + SCALPLUS) + YYY - GRP.MeasureString(T_PQFai, FONTPG).Height * 2.5
-        ScaleTrans(FTango)
+        ScaleTrans(GRP)
         GRP.DrawString(T_PC, FONTPG, Brushes.Black, PC(0), PC(1), StrFLeft)
         'δ の表示
-        Dim PθΒ(1) As Integer
-        Dim T_θΒ As String
-        T_θΒ = "δ=" & Format(T, "##0.##0") & "度"
-        PθΒ(0) = E_(0) * (SCAL + SCALPLUS) + XXX
-        PθΒ(1) = Y_(50) * (SCAL + SCALPLUS) + YYY - GRP.MeasureString(T_PQFai, FONTPG).Height * 1
-        ScaleTrans(FTango)
-        GRP.DrawString(T_θΒ, FONTPG, Brushes.Black, PθΒ(0), PθΒ(1), StrFLeft)
+        Dim PθB(1) As Integer
+        Dim T_θB As String
+        T_θB = "δ=" & Format(T, "##0.##0") & "度"
+        PθB(0) = E_(0) * (SCAL + SCALPLUS) + XXX
+        PθB(1) = Y_(50) * (SCAL + SCALPLUS) + YYY - GRP.MeasureString(T_PQFai, FONTPG).Height
+        ScaleTrans(GRP)
+        GRP.DrawString(T_θB, FONTPG, Brushes.Black, PθB(0), PθB(1), StrFLeft)
 
         '外枠線を表示する
         If GraphicOn = True Then
@@ -1167,7 +1163,7 @@ Nexθ6:
             ' VXAX and VXAY store the origin's offset from the frame corner.
             VXAX = XXX - PrintX
             VXAY = YYY - PrintY
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.DrawRectangle(Pens.Red, PrintX, PrintY, PictureSizeX, PictureSizeY)
             Dim T_S1 As String
             T_S1 = "この印刷枠の中に入れてください。"
@@ -1175,16 +1171,12 @@ Nexθ6:
             ' height. It uses the same height/width swap as the other vertical labels.
             PV(0) = PrintX - GRP.MeasureString(T_S1, FONTPG).Height
             PV(1) = PrintY + PictureSizeY / 2 + GRP.MeasureString(T_S1, FONTPG).Width / 2
-            ScaleTrans(FTango)
+            ScaleTrans(GRP)
             GRP.TranslateTransform(PV(0), PV(1))
             GRP.RotateTransform(-90)
             GRP.DrawString(T_S1, FONTPG, Brushes.Black, 0, 0)
             GRP.ResetTransform()
         End If
-
-        ' The Graphics belongs to the caller. Clearing this local reference does not dispose
-        ' it.
-        GRP = Nothing
 
     End Sub
 

@@ -25,7 +25,7 @@ Partial Public Class Form4
         ' This holds only when every input passes CulCheck's rules. Every comparison is evaluated,
         ' because And and Or do not short-circuit.
         If D > 0 And (A > 0 Or A = 0) And U > 0 And (Q > 0 Or Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then '計算結果^℃が評価されることの判断
-            Dim OrbeeGraphic As Graphics
+            Dim PictureGraphics As Graphics
             Dim StF, StF2, StF3 As New StringFormat 'オブジェクトをインスタンス化
             StF.Alignment = StringAlignment.Center
             StF2.Alignment = StringAlignment.Far
@@ -93,12 +93,12 @@ Partial Public Class Form4
             ' Drawing through CreateGraphics is not kept by the control and is erased by the next
             ' Refresh or repaint. This is why every handler calls Refresh first and GraphicRedraw
             ' after it.
-            OrbeeGraphic = PictureBox1.CreateGraphics
-            With OrbeeGraphic
-                GraphicGraphic(OrbeeGraphic)
+            PictureGraphics = PictureBox1.CreateGraphics
+            With PictureGraphics
+                DrawDiagram(PictureGraphics)
                 .ResetTransform()
             End With
-            OrbeeGraphic.Dispose()
+            PictureGraphics.Dispose()
 
         End If
     End Sub
@@ -263,7 +263,7 @@ Partial Public Class Form4
         Do Until TimerT > 10000
             TimerTV = 0
             Do Until TimerTV > 5000
-                TimerFuck = TimerTV * TimerT
+                TimerProduct = TimerTV * TimerT
                 TimerTV = TimerTV + 1
             Loop
             TimerT = TimerT + 1
@@ -273,10 +273,10 @@ Partial Public Class Form4
             Dim SPT As SizeF
             Me.Width = 600
             Me.Height = 600
-            Dim T(10) As Double
-            Dim OY1(4), OX1(4) As Integer
+            Dim W1(10) As Double
+            Dim X1(4), Y1(4) As Integer
             Dim SAVEX, SAVEY As Integer
-            Dim HIKUI5, HIKUI4 As Double
+            Dim PictureSpaceX, PictureSpaceY As Double
             Dim SAINT, PLUSZT As Integer
             Dim WWW As Boolean
             ' The search centres on 300,300, half of the forced 600 x 600 window. XXX * 2 below is
@@ -286,49 +286,49 @@ Partial Public Class Form4
             SCALPLUS = 0 '初期化
             XSCAL = 30 : YSCAL = 30 : XYPLUS = 20 : YAM = 2 : PLUSZERO = 5
             PLUSZT = 10
-            ' SAINT starts its tests at 2 and grows by 1 until the width (T(5) or T(8)) or the
-            ' height (T(6)) exceeds 600. The loop only ends if these extents grow with SAINT. If
+            ' SAINT starts its tests at 2 and grows by 1 until the width (W1(5) or W1(8)) or the
+            ' height (W1(6)) exceeds 600. The loop only ends if these extents grow with SAINT. If
             ' SAINT 2 already overflows, SCAL becomes 1 without being tested.
             Do
                 SAINT = SAINT + 1
-                ' T(1) is the left edge, including the label height and PLUSZT padding. T(2) is
+                ' W1(1) is the left edge, including the label height and PLUSZT padding. W1(2) is
                 ' the top edge.
-                SPT = G.MeasureString("YR=", FONTPG) : T(1) = E_(50) * SAINT - LR * SAINT + XXX - (XSCAL + XYPLUS * 2) - SPT.Height - PLUSZT
-                SPT = G.MeasureString("LR=", FONTPG) : T(2) = Y_(50) * SAINT - YR * SAINT - D * SAINT + YYY - (YSCAL + XYPLUS * 2) - SPT.Height - PLUSZT
-                T(3) = L22 * SAINT + XXX + PLUSZT
-                T(4) = Y_(50) * SAINT + YYY + PLUSZT
-                T(5) = T(3) - T(1)
-                T(6) = T(4) - T(2)
-                SPT = G.MeasureString("γ=" & Format(U, "##0.##0") & "kN/㎥", FONTPG) : T(7) = E_(0) * SAINT + XXX + SPT.Width + PLUSZT
-                T(8) = T(7) - T(1)
-            Loop Until XXX * 2 < T(5) Or XXX * 2 < T(8) Or YYY * 2 < T(6)
-            ' WWW selects the wider right edge: the L22 point (T(5)) or the end of the γ label
-            ' (T(8)).
-            If T(5) > T(8) Then WWW = True
+                SPT = G.MeasureString("YR=", FONTPG) : W1(1) = E_(50) * SAINT - LR * SAINT + XXX - (XSCAL + XYPLUS * 2) - SPT.Height - PLUSZT
+                SPT = G.MeasureString("LR=", FONTPG) : W1(2) = Y_(50) * SAINT - YR * SAINT - D * SAINT + YYY - (YSCAL + XYPLUS * 2) - SPT.Height - PLUSZT
+                W1(3) = L22 * SAINT + XXX + PLUSZT
+                W1(4) = Y_(50) * SAINT + YYY + PLUSZT
+                W1(5) = W1(3) - W1(1)
+                W1(6) = W1(4) - W1(2)
+                SPT = G.MeasureString("γ=" & Format(U, "##0.##0") & "kN/㎥", FONTPG) : W1(7) = E_(0) * SAINT + XXX + SPT.Width + PLUSZT
+                W1(8) = W1(7) - W1(1)
+            Loop Until XXX * 2 < W1(5) Or XXX * 2 < W1(8) Or YYY * 2 < W1(6)
+            ' WWW selects the wider right edge: the L22 point (W1(5)) or the end of the γ label
+            ' (W1(8)).
+            If W1(5) > W1(8) Then WWW = True
             ' This is the last SAINT whose extents still fitted.
             SCAL = SAINT - 1
-            ' OY1 holds the horizontal edges and OX1 the vertical edges, recomputed at the chosen
+            ' X1 holds the horizontal edges and Y1 the vertical edges, recomputed at the chosen
             ' SCAL.
-            SPT = G.MeasureString("YR=", FONTPG) : OY1(0) = E_(50) * SCAL - LR * SCAL + XXX - (XSCAL + XYPLUS * 2) - SPT.Height - PLUSZT
-            SPT = G.MeasureString("LR=", FONTPG) : OX1(0) = Y_(50) * SCAL - YR * SCAL - D * SCAL + YYY - (YSCAL + XYPLUS * 2) - SPT.Height - PLUSZT
-            OY1(1) = L22 * SCAL + XXX + PLUSZT : OX1(1) = Y_(50) * SCAL + YYY + PLUSZT
-            SPT = G.MeasureString("γ=" & Format(U, "##0.##0") & "kN/㎥", FONTPG) : OY1(2) = E_(0) * SCAL + XXX + SPT.Width + PLUSZT
+            SPT = G.MeasureString("YR=", FONTPG) : X1(0) = E_(50) * SCAL - LR * SCAL + XXX - (XSCAL + XYPLUS * 2) - SPT.Height - PLUSZT
+            SPT = G.MeasureString("LR=", FONTPG) : Y1(0) = Y_(50) * SCAL - YR * SCAL - D * SCAL + YYY - (YSCAL + XYPLUS * 2) - SPT.Height - PLUSZT
+            X1(1) = L22 * SCAL + XXX + PLUSZT : Y1(1) = Y_(50) * SCAL + YYY + PLUSZT
+            SPT = G.MeasureString("γ=" & Format(U, "##0.##0") & "kN/㎥", FONTPG) : X1(2) = E_(0) * SCAL + XXX + SPT.Width + PLUSZT
             If WWW Then
-                OY1(4) = OY1(1) - OY1(0)
+                X1(4) = X1(1) - X1(0)
             Else
-                OY1(4) = OY1(2) - OY1(0)
+                X1(4) = X1(2) - X1(0)
             End If
-            OX1(4) = OX1(1) - OX1(0)
+            Y1(4) = Y1(1) - Y1(0)
             ' This is the half margin left over in 600 pixels. For example, a drawing 400 wide
-            ' gives HIKUI5 = 100.
-            HIKUI5 = (XXX * 2 - OY1(4)) / 2
-            HIKUI4 = (YYY * 2 - OX1(4)) / 2
-            SAVEX = XXX + HIKUI5
-            SAVEY = YYY + HIKUI4
-            ' OY1(0) already contains XXX, so the new XXX puts the left edge exactly at the
+            ' gives PictureSpaceX = 100.
+            PictureSpaceX = (XXX * 2 - X1(4)) / 2
+            PictureSpaceY = (YYY * 2 - Y1(4)) / 2
+            SAVEX = XXX + PictureSpaceX
+            SAVEY = YYY + PictureSpaceY
+            ' X1(0) already contains XXX, so the new XXX puts the left edge exactly at the
             ' margin. With the numbers above, the drawing spans x = 100 to 500.
-            XXX = SAVEX - OY1(0)
-            YYY = SAVEY - OX1(0)
+            XXX = SAVEX - X1(0)
+            YYY = SAVEY - Y1(0)
             Me.Width = 600
             Me.Height = 600
             G.Dispose()

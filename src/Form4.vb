@@ -343,5 +343,5 @@ Partial Public Class Form4
     Private H As Integer
     Private TimerT As Integer
     Private TimerTV As Integer
-    Private TimerFuck As Integer
+    Private TimerProduct As Integer
 End Class

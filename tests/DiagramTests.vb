@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The diagram window Form4, opened after a calculation from グラフィック表示 and from the grid's
-''' context menu, drawn into a bitmap through its own GraphicGraphic.
+''' context menu, drawn into a bitmap through its own DrawDiagram.
 ''' </summary>
 Public Class DiagramTests
     ''' <summary>Opens Form4 through Start, runs Act on it while it is shown, then closes it.</summary>
@@ -25,7 +25,7 @@ Public Class DiagramTests
         Dim B As New Bitmap(G.PictureBox1.Width, G.PictureBox1.Height)
         Using Gr As Graphics = Graphics.FromImage(B)
             Gr.Clear(Color.White)
-            Run(G, "GraphicGraphic", Gr)
+            Run(G, "DrawDiagram", Gr)
         End Using
         Return B
     End Function
