@@ -603,8 +603,8 @@ Partial Public Class Form6
         GraphicDefault = False
         GraphicOn = True
 
-        Dim rFrm5 = New Form4
-        rFrm5.Show()
+        Dim f4 = New Form4
+        f4.Show()
 
         GraphUM = NumericUpDownUpM.Value
         GraphBM = NumericUpDownBottomM.Value
@@ -619,7 +619,7 @@ Partial Public Class Form6
             PictureSizeY = YYHEIGHT - 25 * NXXB - GraphUM - GraphBM
         End If
 
-        With rFrm5
+        With f4
             .WindowState = FormWindowState.Maximized
             .FormBorderStyle = FormBorderStyle.FixedSingle
             .Text = "印刷用" & .Text

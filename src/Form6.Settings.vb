@@ -135,8 +135,7 @@ Partial Public Class Form6
             MsgBox("計算結果を一度保存してください。", MsgBoxStyle.Question, "設定保存確認")
             Exit Sub
         End If
-        Dim Rename As Integer = MsgBox("設定を保存しますか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "設定保存確認")
-        If Rename = vbOK Then
+        If MsgBox("設定を保存しますか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "設定保存確認") = vbOK Then
             ' The settings file is the results file path with "p" appended, so "spiral.dat"
             ' becomes "spiral.datp".
             FnamePSV = SavefileName001 & "p"
@@ -208,8 +207,7 @@ Partial Public Class Form6
     Private Sub OpenNew()
 
         '読込みボタンがクリックされた時の処理
-        Dim Reload As Integer = MsgBox("設定を読込ますか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "設定読込確認")
-        If Reload = vbOK Then
+        If MsgBox("設定を読込ますか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "設定読込確認") = vbOK Then
             FnamePSV = SavefileName001 & "p"
             If Dir$(FnamePSV) = "" Then
                 Dim msg(1) As String
@@ -222,20 +220,18 @@ Partial Public Class Form6
             Dim cnt As Integer = 0
             Dim i As Integer
             i = 0
-            Dim A As String = ""
+            Dim TextLine As String = ""
             Dim b() As String
             Do While sr.Peek() <> -1
                 ' Lines are joined with no separator. The trailing comma written on every line is
                 ' what keeps the last field of one line apart from the first field of the next.
-                A = A & sr.ReadLine()
+                TextLine = TextLine & sr.ReadLine()
                 cnt = cnt + 1
             Loop
             sr.Close()
-            b = A.Split(CChar(","))
+            b = TextLine.Split(","c)
             i = UBound(b, 1)
 
-            Dim strtemp As String
-            Dim i001 As Single
             Dim S1 As System.Drawing.Printing.PaperSize
             ' The file has 14 lines and UBound 35 without the graphic block, or 20 lines and
             ' UBound 48 with it. The trailing comma on the last line adds one empty element, so 35
@@ -267,11 +263,9 @@ Partial Public Class Form6
                 ComboBoxA2.Text = b(10)
                 NumericUpDownAX.Text = b(11)
                 NumericUpDownAY.Text = b(12)
-                i001 = CSng(b(14))
-                strtemp = b(13)
                 ' Only family and size are restored, and the style is always Regular. The font is
                 ' set on the dialog, not on FONTA.
-                FontDialogA.Font = New Drawing.Font(strtemp, i001, (Drawing.FontStyle.Regular))
+                FontDialogA.Font = New Drawing.Font(b(13), CSng(b(14)), Drawing.FontStyle.Regular)
 
                 CheckBoxB.Checked = CBool(b(15))
                 CheckBoxBU.Checked = CBool(b(16))
@@ -281,21 +275,17 @@ Partial Public Class Form6
                 ComboBoxB2.Text = b(20)
                 NumericUpDownBX.Text = b(21)
                 NumericUpDownBY.Text = b(22)
-                i001 = CSng(b(24))
-                strtemp = b(23)
-                FontDialogB.Font = New Drawing.Font(strtemp, i001, (Drawing.FontStyle.Regular))
+                FontDialogB.Font = New Drawing.Font(b(23), CSng(b(24)), Drawing.FontStyle.Regular)
 
                 CheckBoxC.Checked = CBool(b(25))
                 CheckBoxCU.Checked = CBool(b(26))
                 CheckBoxCB.Checked = CBool(b(27))
                 CheckBoxCS.Checked = CBool(b(28))
-                TextBoxC.Text = CStr(b(29))
+                TextBoxC.Text = b(29)
                 ComboBoxC.Text = b(30)
                 NumericUpDownCX.Text = b(31)
                 NumericUpDownCY.Text = b(32)
-                i001 = CSng(b(34))
-                strtemp = b(33)
-                FontDialogC.Font = New Drawing.Font(strtemp, i001, (Drawing.FontStyle.Regular))
+                FontDialogC.Font = New Drawing.Font(b(33), CSng(b(34)), Drawing.FontStyle.Regular)
 
                 ' The graphic block is read only for a 20-line file with UBound 48. Otherwise
                 ' those values keep what they held.
@@ -315,10 +305,8 @@ Partial Public Class Form6
 
                     YAM = CInt(b(44))
                     PLUSZERO = CInt(b(45))
-                    strtemp = b(46)
-                    i001 = CSng(b(47))
                     ' The pages take FONTPG from FontDialog2, so the font is set on the dialog.
-                    FontDialog2.Font = New Drawing.Font(strtemp, i001, (Drawing.FontStyle.Regular))
+                    FontDialog2.Font = New Drawing.Font(b(46), CSng(b(47)), Drawing.FontStyle.Regular)
 
                     XXX = 1
                     YYY = 1
