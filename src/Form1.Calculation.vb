@@ -20,18 +20,16 @@ Partial Public Class Form1
         If D > 0 And (A > 0 Or _
            A = 0) And U > 0 And (Q > 0 Or Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
-            Dim msg(1) As String
-            msg(1) = Format("計算してください。", "") & vbCrLf
-            MsgBox(msg(1), MsgBoxStyle.Exclamation, "注意")
+            MsgBox("計算してください。" & vbCrLf, MsgBoxStyle.Exclamation, "注意")
             Exit Sub
         End If
         Call Preset()
         If InputChanged = True Then
             Dim Answer As Integer
             Dim msg(1) As String
-            msg(1) = Format("入力情報が変更されていますが、計算処理されていません。", "") & vbCrLf & vbCrLf
-            msg(1) = msg(1) & Format("Ok で計算処理をしたあと、処理を実行します。", "") & vbCrLf
-            msg(1) = msg(1) & Format("Cancel で処理を中止します。", "") & vbCrLf
+            msg(1) = "入力情報が変更されていますが、計算処理されていません。" & vbCrLf & vbCrLf
+            msg(1) = msg(1) & "Ok で計算処理をしたあと、処理を実行します。" & vbCrLf
+            msg(1) = msg(1) & "Cancel で処理を中止します。" & vbCrLf
             Answer = MsgBox(msg(1), MsgBoxStyle.OkCancel Or MsgBoxStyle.Question Or _
             MsgBoxStyle.Critical, "注意")
             ' InputChanged is cleared before the answer is read, so after Cancel the next save does
@@ -347,8 +345,8 @@ Partial Public Class Form1
         With TextBox001
             If D > 0 Then
             Else
-                msg(1) = Format("入力ミス", "") & vbCrLf
-                msg(1) = msg(1) & Format("深さは 0m 以上です", "") & vbCrLf
+                msg(1) = "入力ミス" & vbCrLf
+                msg(1) = msg(1) & "深さは 0m 以上です" & vbCrLf
                 MsgBox(msg(1), MsgBoxStyle.Exclamation, "計算中止")
                 .Focus()
                 CheckError = True
@@ -358,8 +356,8 @@ Partial Public Class Form1
         With TextBox002
             If A > 0 Or A = 0 Then
             Else
-                msg(2) = Format("入力ミス", "") & vbCrLf
-                msg(2) = msg(2) & Format("内部摩擦角は 0°以上です", "") & vbCrLf
+                msg(2) = "入力ミス" & vbCrLf
+                msg(2) = msg(2) & "内部摩擦角は 0°以上です" & vbCrLf
                 MsgBox(msg(2), MsgBoxStyle.Exclamation, "計算中止")
                 .Focus()
                 CheckError = True
@@ -369,8 +367,8 @@ Partial Public Class Form1
         With TextBox003
             If U > 0 Then
             Else
-                msg(3) = Format("入力ミス", "") & vbCrLf
-                msg(3) = msg(3) & Format("単位重量は 0 以上です", "") & vbCrLf
+                msg(3) = "入力ミス" & vbCrLf
+                msg(3) = msg(3) & "単位重量は 0 以上です" & vbCrLf
                 MsgBox(msg(3), MsgBoxStyle.Exclamation, "計算中止")
                 .Focus()
                 CheckError = True
@@ -380,8 +378,8 @@ Partial Public Class Form1
         With TextBox005
             If Q >= 0 And Q <= 1 Then
             Else
-                msg(4) = Format("入力ミス", "") & vbCrLf
-                msg(4) = msg(4) & Format("土圧作用点までの係数は 0 以上 1 以下です", "") & vbCrLf
+                msg(4) = "入力ミス" & vbCrLf
+                msg(4) = msg(4) & "土圧作用点までの係数は 0 以上 1 以下です" & vbCrLf
                 MsgBox(msg(4), MsgBoxStyle.Exclamation, "計算中止")
                 .Focus()
                 CheckError = True
@@ -392,8 +390,8 @@ Partial Public Class Form1
             ' K from 3 to 20 keeps the column index into N at 24 or less.
             If K <= 20 And K >= 3 Then
             Else
-                msg(5) = Format("入力ミス", "") & vbCrLf
-                msg(5) = msg(5) & Format("分割数 20≧K≧3 です", "") & vbCrLf
+                msg(5) = "入力ミス" & vbCrLf
+                msg(5) = msg(5) & "分割数 20≧K≧3 です" & vbCrLf
                 MsgBox(msg(5), MsgBoxStyle.Exclamation, "計算中止")
                 .Focus()
                 CheckError = True
@@ -403,8 +401,8 @@ Partial Public Class Form1
         With TextBox011
             If R33 > 0 Then
             Else
-                msg(6) = Format("入力ミス", "") & vbCrLf
-                msg(6) = msg(6) & Format("半径増分値は 0m 以上です", "") & vbCrLf
+                msg(6) = "入力ミス" & vbCrLf
+                msg(6) = msg(6) & "半径増分値は 0m 以上です" & vbCrLf
                 MsgBox(msg(6), MsgBoxStyle.Exclamation, "計算中止")
                 .Focus()
                 CheckError = True
@@ -432,18 +430,16 @@ Partial Public Class Form1
         If D > 0 And (A > 0 Or _
            A = 0) And U > 0 And (Q > 0 Or Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
-            Dim msg(1) As String
-            msg(1) = Format("計算してください。", "") & vbCrLf
-            MsgBox(msg(1), MsgBoxStyle.Exclamation, "注意")
+            MsgBox("計算してください。" & vbCrLf, MsgBoxStyle.Exclamation, "注意")
             Exit Sub
         End If
         Call Preset()
         If InputChanged = True Then
             Dim Answer As Integer
             Dim msg(1) As String
-            msg(1) = Format("入力情報が変更されていますが、計算処理されていません。", "") & vbCrLf & vbCrLf
-            msg(1) = msg(1) & Format("Ok で計算処理をしたあと、処理を実行します。", "") & vbCrLf
-            msg(1) = msg(1) & Format("Cancel で処理を中止します。", "") & vbCrLf
+            msg(1) = "入力情報が変更されていますが、計算処理されていません。" & vbCrLf & vbCrLf
+            msg(1) = msg(1) & "Ok で計算処理をしたあと、処理を実行します。" & vbCrLf
+            msg(1) = msg(1) & "Cancel で処理を中止します。" & vbCrLf
             Answer = MsgBox(msg(1), MsgBoxStyle.OkCancel Or MsgBoxStyle.Question Or _
             MsgBoxStyle.Critical, "注意")
             InputChanged = False

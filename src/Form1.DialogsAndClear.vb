@@ -81,9 +81,9 @@ Partial Public Class Form1
         If InputChanged = True Then
             Dim msg1(1) As String
             Dim MsgBoxresult1 As Integer
-            msg1(1) = Format("入力情報が変更されています。") + vbCr + vbLf + vbCr + vbLf
-            msg1(1) += Format("Ok で処理を実行します。") + vbCr + vbLf
-            msg1(1) += Format("Cancel で処理を中止します。") + vbCr + vbLf
+            msg1(1) = "入力情報が変更されています。" + vbCr + vbLf + vbCr + vbLf
+            msg1(1) += "Ok で処理を実行します。" + vbCr + vbLf
+            msg1(1) += "Cancel で処理を中止します。" + vbCr + vbLf
             MsgBoxresult1 = MsgBox(msg1(1), MsgBoxStyle.Critical + MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton1, "注意")
             ' The flag is cleared whichever button is pressed, so the same change is warned about
             ' only once.
@@ -180,9 +180,9 @@ Partial Public Class Form1
         If InputChanged = True Then
             Dim msg1(1) As String
             Dim MsgBoxresult1 As Integer
-            msg1(1) = Format("入力情報が変更されていますが、計算処理されていません。") + vbCr + vbLf + vbCr + vbLf
-            msg1(1) += Format("Ok で計算処理をしたあと、処理を実行します。") + vbCr + vbLf
-            msg1(1) += Format("Cancel で処理を中止します。") + vbCr + vbLf
+            msg1(1) = "入力情報が変更されていますが、計算処理されていません。" + vbCr + vbLf + vbCr + vbLf
+            msg1(1) += "Ok で計算処理をしたあと、処理を実行します。" + vbCr + vbLf
+            msg1(1) += "Cancel で処理を中止します。" + vbCr + vbLf
             MsgBoxresult1 = MsgBox(msg1(1), MsgBoxStyle.Critical + MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton1, "注意")
             InputChanged = False
             If MsgBoxresult1 = MsgBoxResult.Ok Then
@@ -205,18 +205,16 @@ Partial Public Class Form1
             A = 0) And U > 0 And (Q > 0 Or
             Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
-            Dim msg2(1) As String
-            msg2(1) = Format("計算してください。") + vbCr + vbLf
-            MsgBox(msg2(1), MsgBoxStyle.Exclamation, "注意")
+            MsgBox("計算してください。" + vbCr + vbLf, MsgBoxStyle.Exclamation, "注意")
             Exit Sub
         End If
         Preset()
         If InputChanged = True Then
             Dim msg1(1) As String
             Dim MsgBoxresult1 As Integer
-            msg1(1) = Format("入力情報が変更されていますが、計算処理されていません。") + vbCr + vbLf + vbCr + vbLf
-            msg1(1) += Format("Ok で計算処理をしたあと、処理を実行します。") + vbCr + vbLf
-            msg1(1) += Format("Cancel で処理を中止します。") + vbCr + vbLf
+            msg1(1) = "入力情報が変更されていますが、計算処理されていません。" + vbCr + vbLf + vbCr + vbLf
+            msg1(1) += "Ok で計算処理をしたあと、処理を実行します。" + vbCr + vbLf
+            msg1(1) += "Cancel で処理を中止します。" + vbCr + vbLf
             MsgBoxresult1 = MsgBox(msg1(1), MsgBoxStyle.Critical + MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton1, "注意")
             InputChanged = False
             If MsgBoxresult1 = MsgBoxResult.Ok Then
@@ -245,18 +243,16 @@ Partial Public Class Form1
             A = 0) And U > 0 And (Q > 0 Or
             Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
-            Dim msg2(1) As String
-            msg2(1) = Format("計算してください。") + vbCr + vbLf
-            MsgBox(msg2(1), MsgBoxStyle.Exclamation, "注意")
+            MsgBox("計算してください。" + vbCr + vbLf, MsgBoxStyle.Exclamation, "注意")
             Exit Sub
         End If
         Preset()
         If InputChanged = True Then
             Dim msg1(1) As String
             Dim MsgBoxresult1 As Integer
-            msg1(1) = Format("入力情報が変更されていますが、計算処理されていません。") + vbCr + vbLf + vbCr + vbLf
-            msg1(1) += Format("Ok で計算処理をしたあと、処理を実行します。") + vbCr + vbLf
-            msg1(1) += Format("Cancel で処理を中止します。") + vbCr + vbLf
+            msg1(1) = "入力情報が変更されていますが、計算処理されていません。" + vbCr + vbLf + vbCr + vbLf
+            msg1(1) += "Ok で計算処理をしたあと、処理を実行します。" + vbCr + vbLf
+            msg1(1) += "Cancel で処理を中止します。" + vbCr + vbLf
             MsgBoxresult1 = MsgBox(msg1(1), MsgBoxStyle.Critical + MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton1, "注意")
             InputChanged = False
             If MsgBoxresult1 = MsgBoxResult.Ok Then

@@ -91,9 +91,7 @@ Partial Public Class Form1
         If D > 0 And (A > 0 Or A = 0) And U > 0 And (Q > 0 Or
             Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
-            Dim dtm0(1) As String
-            dtm0(1) = Format("計算してください。", "") + vbCrLf
-            MsgBox(dtm0(1), MsgBoxStyle.Exclamation, "注意")
+            MsgBox("計算してください。" + vbCrLf, MsgBoxStyle.Exclamation, "注意")
             Exit Sub
         End If
         ' If Preset raises InputChanged, recalculation must happen before export so the sheet
@@ -102,9 +100,9 @@ Partial Public Class Form1
         If InputChanged = True Then
             Dim J As Integer
             Dim dtm1(1) As String
-            dtm1(1) = Format("入力情報が変更されていますが、計算処理されていません。", "") + vbCrLf + vbCrLf
-            dtm1(1) = dtm1(1) + Format("Ok で計算処理をしたあと、処理を実行します。", "") + vbCrLf
-            dtm1(1) = dtm1(1) + Format("Cancel で処理を中止します。", "") + vbCrLf
+            dtm1(1) = "入力情報が変更されていますが、計算処理されていません。" + vbCrLf + vbCrLf
+            dtm1(1) = dtm1(1) + "Ok で計算処理をしたあと、処理を実行します。" + vbCrLf
+            dtm1(1) = dtm1(1) + "Cancel で処理を中止します。" + vbCrLf
             J = MsgBox(dtm1(1), MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, "注意")
             ' InputChanged is cleared before the answer is read, so Cancel also drops the pending
             ' warning.
@@ -142,14 +140,14 @@ Partial Public Class Form1
         ' ends the export with a message.
         On Error GoTo ExcelError
         ReDim dtm(2)
-        dtm(2) = Format("OKを押してから何もせず、", "") + vbCrLf
-        dtm(2) = dtm(2) + Format("しばらくお待ちください。", "") + vbCrLf
+        dtm(2) = "OKを押してから何もせず、" + vbCrLf
+        dtm(2) = dtm(2) + "しばらくお待ちください。" + vbCrLf
         MsgBox(dtm(2), MsgBoxStyle.Exclamation, "注意")
         ExcelOut(xlSheet_)
         On Error GoTo 0
         Exit Sub
 ExcelError:
-        MsgBox(Format("Excel へ出力できませんでした。", "") + vbCrLf + Err.Description, MsgBoxStyle.Exclamation, "注意")
+        MsgBox("Excel へ出力できませんでした。" + vbCrLf + Err.Description, MsgBoxStyle.Exclamation, "注意")
     End Sub
 
     Private Sub DataGrid1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid1.Click
@@ -161,18 +159,16 @@ ExcelError:
         If D > 0 And (A > 0 Or A = 0) And U > 0 And (Q > 0 Or
             Q < 1) And K <= 20 And K >= 3 And R33 > 0 Then
         Else
-            Dim dtm(1) As String
-            dtm(1) = Format("計算してください。", "") + vbCrLf
-            MsgBox(dtm(1), MsgBoxStyle.Exclamation, "注意")
+            MsgBox("計算してください。" + vbCrLf, MsgBoxStyle.Exclamation, "注意")
             Exit Sub
         End If
         Preset()
         If InputChanged = True Then
             Dim J As Integer
             Dim dtm1(1) As String
-            dtm1(1) = Format("入力情報が変更されていますが、計算処理されていません。", "") + vbCrLf + vbCrLf
-            dtm1(1) = dtm1(1) + Format("Ok で計算処理をしたあと、処理を実行します。", "") + vbCrLf
-            dtm1(1) = dtm1(1) + Format("Cancel で処理を中止します。", "") + vbCrLf
+            dtm1(1) = "入力情報が変更されていますが、計算処理されていません。" + vbCrLf + vbCrLf
+            dtm1(1) = dtm1(1) + "Ok で計算処理をしたあと、処理を実行します。" + vbCrLf
+            dtm1(1) = dtm1(1) + "Cancel で処理を中止します。" + vbCrLf
             J = MsgBox(dtm1(1), MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, "注意")
             InputChanged = False
             If J = MsgBoxResult.Cancel Then

@@ -290,9 +290,9 @@ Partial Public Class Form1
             Dim Response As Integer
             If InputChanged = True Then
                 Dim msg(1) As String
-                msg(1) = Format("入力情報が変更されています。") + vbCrLf + vbCrLf
-                msg(1) = msg(1) + Format("Ok で処理を実行します。") + vbCrLf
-                msg(1) = msg(1) + Format("Cancel で処理を中止します。") + vbCrLf
+                msg(1) = "入力情報が変更されています。" + vbCrLf + vbCrLf
+                msg(1) = msg(1) + "Ok で処理を実行します。" + vbCrLf
+                msg(1) = msg(1) + "Cancel で処理を中止します。" + vbCrLf
                 Response = MsgBox(msg(1), _
                                   MsgBoxStyle.Exclamation Or _
                                   MsgBoxStyle.Critical Or _
@@ -499,11 +499,7 @@ Partial Public Class Form1
         If Dir(HelpFile, FileAttribute.Normal) <> "" Then
             System.Diagnostics.Process.Start(HelpFile)
         Else
-
-            Dim msg(1) As String
-            msg(1) = Format("HelpFile: 対数らせんの計算（SI単位）.CHM がありません。") + vbCrLf
-
-            MsgBox(msg(1), _
+            MsgBox("HelpFile: 対数らせんの計算（SI単位）.CHM がありません。" + vbCrLf, _
                    MsgBoxStyle.Exclamation, "注意")
         End If
     End Sub

@@ -305,9 +305,9 @@ L0:     '---------------------
         If InputChanged Then
             Dim res As MsgBoxResult
             Dim msg(1) As String
-            msg(1) = Format("入力情報が変更されています。", "") & vbCrLf & vbCrLf
-            msg(1) = msg(1) & Format("Ok で処理を実行します。", "") & vbCrLf
-            msg(1) = msg(1) & Format("Cancel で処理を中止します。", "") & vbCrLf
+            msg(1) = "入力情報が変更されています。" & vbCrLf & vbCrLf
+            msg(1) = msg(1) & "Ok で処理を実行します。" & vbCrLf
+            msg(1) = msg(1) & "Cancel で処理を中止します。" & vbCrLf
             res = MsgBox(msg(1), CType(MsgBoxStyle.OkCancel + MsgBoxStyle.Exclamation, MsgBoxStyle), "注意")
             InputChanged = False
             If res <> MsgBoxResult.Ok Then
@@ -380,10 +380,7 @@ L0:     'End If
         ' This test passes only when every input passes CulCheck's rules.
         If D > 0# And (A > 0# Or A = 0#) And U > 0# And (Q > 0# Or Q < 1#) And K <= 20# And K >= 3# And R33 > 0# Then
         Else
-            Dim res As MsgBoxResult
-            Dim msg(1) As String
-            msg(1) = Format("計算してください。", "") & vbCrLf
-            res = MsgBox(msg(1), CType(MsgBoxStyle.Exclamation, MsgBoxStyle), "注意")
+            MsgBox("計算してください。" & vbCrLf, MsgBoxStyle.Exclamation, "注意")
             Exit Sub
         End If
 
@@ -391,9 +388,9 @@ L0:     'End If
         If InputChanged Then
             Dim res As MsgBoxResult
             Dim msg(1) As String
-            msg(1) = Format("入力情報が変更されていますが、計算処理されていません。", "") & vbCrLf & vbCrLf
-            msg(1) = msg(1) & Format("Ok で計算処理をしたあと、処理を実行します。", "") & vbCrLf
-            msg(1) = msg(1) & Format("Cancel で処理を中止します。", "") & vbCrLf
+            msg(1) = "入力情報が変更されていますが、計算処理されていません。" & vbCrLf & vbCrLf
+            msg(1) = msg(1) & "Ok で計算処理をしたあと、処理を実行します。" & vbCrLf
+            msg(1) = msg(1) & "Cancel で処理を中止します。" & vbCrLf
             res = MsgBox(msg(1), CType(MsgBoxStyle.OkCancel + MsgBoxStyle.Exclamation, MsgBoxStyle), "注意")
             InputChanged = False
             If res <> MsgBoxResult.Ok Then

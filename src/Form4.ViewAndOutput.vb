@@ -471,7 +471,7 @@ Partial Public Class Form4
         End If
         Exit Sub
 ExcelError:
-        MsgBox(Format("Excel へ出力できませんでした。", "") + vbCrLf + Err.Description, MsgBoxStyle.Exclamation, "注意")
+        MsgBox("Excel へ出力できませんでした。" + vbCrLf + Err.Description, MsgBoxStyle.Exclamation, "注意")
     End Sub
     Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
         ExcelFromClipBoard()

@@ -388,9 +388,7 @@ Partial Public Class Form6
              Then
 
         Else
-            Dim myerror(1) As String
-            myerror(1) = Format("計算してください。", "") & vbCrLf
-            MsgBox(myerror(1), MsgBoxStyle.Exclamation, "注意")
+            MsgBox("計算してください。" & vbCrLf, MsgBoxStyle.Exclamation, "注意")
             Exit Sub
         End If
 
@@ -589,9 +587,7 @@ Partial Public Class Form6
                 MessageBox.Show(ex.Message)
             End Try
         Else
-            Dim myerror(1) As String
-            myerror(1) = Format("印刷用グラフィックの設定を行ってください。", "")
-            MsgBox(myerror(1), MsgBoxStyle.Exclamation, "注意")
+            MsgBox("印刷用グラフィックの設定を行ってください。", MsgBoxStyle.Exclamation, "注意")
         End If
     End Sub
 

@@ -21,9 +21,7 @@ Partial Public Class Form6
                 MessageBox.Show(ex.Message)
             End Try
         Else
-            Dim msg(1) As String
-            msg(1) = Format$("印刷用グラフィックの設定を行ってください。", "")
-            MsgBox(msg(1), MsgBoxStyle.Exclamation, "注意")
+            MsgBox("印刷用グラフィックの設定を行ってください。", MsgBoxStyle.Exclamation, "注意")
         End If
     End Sub
 #End Region
@@ -210,9 +208,7 @@ Partial Public Class Form6
         If MsgBox("設定を読込ますか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "設定読込確認") = vbOK Then
             FnamePSV = SavefileName001 & "p"
             If Dir$(FnamePSV) = "" Then
-                Dim msg(1) As String
-                msg(1) = Format$("印刷用設定ファイルがありません。", "") & vbNewLine
-                MsgBox(msg(1), MsgBoxStyle.Exclamation, "注意")
+                MsgBox("印刷用設定ファイルがありません。" & vbNewLine, MsgBoxStyle.Exclamation, "注意")
                 Exit Sub
             End If
             Dim sr As New System.IO.StreamReader(FnamePSV, System.Text.Encoding.Default)
