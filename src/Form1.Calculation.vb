@@ -102,21 +102,16 @@ Partial Public Class Form1
         '行へのデータの張り付け
         Dim I As Integer
         Dim DataRow As DataRow
-        Dim strSum1, strSum2, strSum3, strSum4 As String
         ' The grid is bound again after the rows are in: a grid bound while its first row is added
         ' loses its current row under Mono, and no later row can be chosen.
         DataGrid1.DataSource = Nothing
         For I = 0 To 50
             DataRow = DataTable.NewRow
             DataRow("分割点") = I + 1
-            strSum1 = Format(T_(I), "##0.#0")
-            DataRow("対数らせんの角度(度)") = strSum1
-            strSum2 = Format(G_(I), "##0.##0")
-            DataRow("R(m)") = strSum2
-            strSum3 = Format(E_(I), "##0.##0")
-            DataRow("X(m)") = strSum3
-            strSum4 = Format(Y_(I), "##0.##0")
-            DataRow("Y(m)") = strSum4
+            DataRow("対数らせんの角度(度)") = Format(T_(I), "##0.#0")
+            DataRow("R(m)") = Format(G_(I), "##0.##0")
+            DataRow("X(m)") = Format(E_(I), "##0.##0")
+            DataRow("Y(m)") = Format(Y_(I), "##0.##0")
             DataTable.Rows.Add(DataRow)
         Next I
         DataGrid1.DataSource = DataTable
@@ -128,7 +123,7 @@ Partial Public Class Form1
 
     Private Sub Cul()
         '計算処理
-        Dim L1, L2, Alp1, Alp2, Alp3, A1, A2, S(10), Alp, Eps, B1, W As Double
+        Dim L1, L2, Alp1, Alp2, A1, A2, S(10), Alp, Eps, B1, W As Double
         Dim E(10), N(90, 90), X(15), Z(16), G(3, 30) As Double
         Dim N5, N6, N7, N9 As Double
         Dim D3, C1, M, Beta As Double
@@ -140,8 +135,7 @@ Partial Public Class Form1
         Z(2) = 1 '計算終了
         D3 = Z(1)
         ' The search stops once the radius passes Z(1) + 19·R33, and Z(4) holds that limit.
-        Z(14) = Z(1) + R33 * 19
-        Z(4) = Z(14)
+        Z(4) = Z(1) + R33 * 19
         Z(5) = 1 '山止め
         M = 1
         X(1) = 1 '数え
@@ -283,8 +277,7 @@ Partial Public Class Form1
         Dim J4 As Integer
         Beta1 = I / 50
         Beta2 = Math.Tan(Math.PI * A / 180)
-        Alp3 = Math.Atan(D / L)
-        Alp1 = Alp3 * 180 / Math.PI
+        Alp1 = Math.Atan(D / L) * 180 / Math.PI
         Alp = 180 - I - A - Alp1
         Eps = Math.Sqrt(L ^ 2 + D ^ 2)
         ' Law of sines in the triangle through the origin and (L, D) gives the start radius C1. LR

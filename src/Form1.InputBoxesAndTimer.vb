@@ -300,8 +300,8 @@ Partial Public Class Form1
                 ' The flag is cleared before the answer is checked, so a second close attempt
                 ' after Cancel is not prompted again.
                 InputChanged = False
-                ' 1 is MsgBoxResult.Ok. Any other answer cancels the close and skips Saving.
-                If Response <> 1 Then
+                ' Any answer but Ok cancels the close and skips Saving.
+                If Response <> MsgBoxResult.Ok Then
                     e.Cancel = True
                     Exit Sub
                 End If

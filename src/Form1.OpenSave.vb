@@ -205,9 +205,7 @@ L0:     '---------------------
                 SChrData += SR.ReadLine
                 LineCount += 1
             Loop
-            Dim splwd1(0) As Char
-            splwd1(0) = CType(",", Char)
-            SData = SChrData.Split(splwd1)
+            SData = SChrData.Split(","c)
             Dim CountI As Integer
             CountI = UBound(SData)
             ' A data file has 70 lines: 1 header, 11 inputs, 1 header, 6 results and 51 table

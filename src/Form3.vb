@@ -223,183 +223,153 @@ Public Class Form3
     ''' disabled, so it cannot be picked for loading.
     ''' </summary>
     Private Sub Checked()
-        Dim FnameVX1 As String = DIR00001 + "\ssv.s01"
-        Dim FnameVX2 As String = DIR00001 + "\ssv.s02"
-        Dim FnameVX3 As String = DIR00001 + "\ssv.s03"
-        Dim FnameVX4 As String = DIR00001 + "\ssv.s04"
-        Dim FnameVX5 As String = DIR00001 + "\ssv.s05"
-        Dim FnameVX6 As String = DIR00001 + "\ssv.s06"
-        Dim FnameVX7 As String = DIR00001 + "\ssv.s07"
-        Dim FnameVX8 As String = DIR00001 + "\ssv.s08"
-        Dim FnameVX9 As String = DIR00001 + "\ssv.s09"
-        Dim FnameVX10 As String = DIR00001 + "\ssv.s10"
-        Dim FnameVX11 As String = DIR00001 + "\ssv.s11"
-        Dim FnameVX12 As String = DIR00001 + "\ssv.s12"
-        Dim FnameVX13 As String = DIR00001 + "\ssv.s13"
-        Dim FnameVX14 As String = DIR00001 + "\ssv.s14"
-        Dim FnameVX15 As String = DIR00001 + "\ssv.s15"
-        Dim FnameVX16 As String = DIR00001 + "\ssv.s16"
-        Dim FnameVX17 As String = DIR00001 + "\ssv.s17"
-        Dim FnameVX18 As String = DIR00001 + "\ssv.s18"
-        Dim FnameVX19 As String = DIR00001 + "\ssv.s19"
-        Dim FnameVX20 As String = DIR00001 + "\ssv.s20"
-        Dim FnameVX21 As String = DIR00001 + "\ssv.s21"
-        Dim FnameVX22 As String = DIR00001 + "\ssv.s22"
-        Dim FnameVX23 As String = DIR00001 + "\ssv.s23"
-        Dim FnameVX24 As String = DIR00001 + "\ssv.s24"
-        Dim FnameVX25 As String = DIR00001 + "\ssv.s25"
-        Dim FnameVX26 As String = DIR00001 + "\ssv.s26"
-        Dim FnameVX27 As String = DIR00001 + "\ssv.s27"
-        Dim FnameVX28 As String = DIR00001 + "\ssv.s28"
-        Dim FnameVX29 As String = DIR00001 + "\ssv.s29"
-        Dim FnameVX30 As String = DIR00001 + "\ssv.s30"
         ' Dir returns "" when no file matches the path.
-        If Dir(FnameVX1, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s01", FileAttribute.Normal) <> "" Then
             RadioButton01.Enabled = True
         Else
             RadioButton01.Enabled = False
         End If
-        If Dir(FnameVX2, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s02", FileAttribute.Normal) <> "" Then
             RadioButton02.Enabled = True
         Else
             RadioButton02.Enabled = False
         End If
-        If Dir(FnameVX3, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s03", FileAttribute.Normal) <> "" Then
             RadioButton03.Enabled = True
         Else
             RadioButton03.Enabled = False
         End If
-        If Dir(FnameVX4, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s04", FileAttribute.Normal) <> "" Then
             RadioButton04.Enabled = True
         Else
             RadioButton04.Enabled = False
         End If
-        If Dir(FnameVX5, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s05", FileAttribute.Normal) <> "" Then
             RadioButton05.Enabled = True
         Else
             RadioButton05.Enabled = False
         End If
-        If Dir(FnameVX6, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s06", FileAttribute.Normal) <> "" Then
             RadioButton06.Enabled = True
         Else
             RadioButton06.Enabled = False
         End If
-        If Dir(FnameVX7, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s07", FileAttribute.Normal) <> "" Then
             RadioButton07.Enabled = True
         Else
             RadioButton07.Enabled = False
         End If
-        If Dir(FnameVX8, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s08", FileAttribute.Normal) <> "" Then
             RadioButton08.Enabled = True
         Else
             RadioButton08.Enabled = False
         End If
-        If Dir(FnameVX9, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s09", FileAttribute.Normal) <> "" Then
             RadioButton09.Enabled = True
         Else
             RadioButton09.Enabled = False
         End If
-        If Dir(FnameVX10, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s10", FileAttribute.Normal) <> "" Then
             RadioButton10.Enabled = True
         Else
             RadioButton10.Enabled = False
         End If
-        If Dir(FnameVX11, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s11", FileAttribute.Normal) <> "" Then
             RadioButton11.Enabled = True
         Else
             RadioButton11.Enabled = False
         End If
-        If Dir(FnameVX12, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s12", FileAttribute.Normal) <> "" Then
             RadioButton12.Enabled = True
         Else
             RadioButton12.Enabled = False
         End If
-        If Dir(FnameVX13, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s13", FileAttribute.Normal) <> "" Then
             RadioButton13.Enabled = True
         Else
             RadioButton13.Enabled = False
         End If
-        If Dir(FnameVX14, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s14", FileAttribute.Normal) <> "" Then
             RadioButton14.Enabled = True
         Else
             RadioButton14.Enabled = False
         End If
-        If Dir(FnameVX15, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s15", FileAttribute.Normal) <> "" Then
             RadioButton15.Enabled = True
         Else
             RadioButton15.Enabled = False
         End If
-        If Dir(FnameVX16, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s16", FileAttribute.Normal) <> "" Then
             RadioButton16.Enabled = True
         Else
             RadioButton16.Enabled = False
         End If
-        If Dir(FnameVX17, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s17", FileAttribute.Normal) <> "" Then
             RadioButton17.Enabled = True
         Else
             RadioButton17.Enabled = False
         End If
-        If Dir(FnameVX18, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s18", FileAttribute.Normal) <> "" Then
             RadioButton18.Enabled = True
         Else
             RadioButton18.Enabled = False
         End If
-        If Dir(FnameVX19, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s19", FileAttribute.Normal) <> "" Then
             RadioButton19.Enabled = True
         Else
             RadioButton19.Enabled = False
         End If
-        If Dir(FnameVX20, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s20", FileAttribute.Normal) <> "" Then
             RadioButton20.Enabled = True
         Else
             RadioButton20.Enabled = False
         End If
-        If Dir(FnameVX21, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s21", FileAttribute.Normal) <> "" Then
             RadioButton21.Enabled = True
         Else
             RadioButton21.Enabled = False
         End If
-        If Dir(FnameVX22, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s22", FileAttribute.Normal) <> "" Then
             RadioButton22.Enabled = True
         Else
             RadioButton22.Enabled = False
         End If
-        If Dir(FnameVX23, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s23", FileAttribute.Normal) <> "" Then
             RadioButton23.Enabled = True
         Else
             RadioButton23.Enabled = False
         End If
-        If Dir(FnameVX24, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s24", FileAttribute.Normal) <> "" Then
             RadioButton24.Enabled = True
         Else
             RadioButton24.Enabled = False
         End If
-        If Dir(FnameVX25, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s25", FileAttribute.Normal) <> "" Then
             RadioButton25.Enabled = True
         Else
             RadioButton25.Enabled = False
         End If
-        If Dir(FnameVX26, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s26", FileAttribute.Normal) <> "" Then
             RadioButton26.Enabled = True
         Else
             RadioButton26.Enabled = False
         End If
-        If Dir(FnameVX27, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s27", FileAttribute.Normal) <> "" Then
             RadioButton27.Enabled = True
         Else
             RadioButton27.Enabled = False
         End If
-        If Dir(FnameVX28, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s28", FileAttribute.Normal) <> "" Then
             RadioButton28.Enabled = True
         Else
             RadioButton28.Enabled = False
         End If
-        If Dir(FnameVX29, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s29", FileAttribute.Normal) <> "" Then
             RadioButton29.Enabled = True
         Else
             RadioButton29.Enabled = False
         End If
-        If Dir(FnameVX30, FileAttribute.Normal) <> "" Then
+        If Dir(DIR00001 + "\ssv.s30", FileAttribute.Normal) <> "" Then
             RadioButton30.Enabled = True
         Else
             RadioButton30.Enabled = False

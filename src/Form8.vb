@@ -15,7 +15,6 @@ Public Class Form8
     Private Function OSVer() As String '' OSのバージョン
 
         Dim strVersion As String = ""
-        Dim uRevision As Integer, strSP As String = ""
 
         OSVer = ""
 
@@ -32,8 +31,7 @@ Public Class Form8
                         ' Windows 98 and 90 is Windows Me.
                         Case 0
                             ''Windows95
-                            uRevision = .Version.Revision
-                            Select Case uRevision.ToString()
+                            Select Case .Version.Revision.ToString()
                                 Case "950a"
                                     strVersion = ":SP1"
                                 Case "950B"
@@ -46,8 +44,7 @@ Public Class Form8
                             OSVer = "Windows 95" & "(" & strVersion & ")"
                         Case 10
                             ''Windows98
-                            uRevision = .Version.Revision
-                            Select Case uRevision.ToString()
+                            Select Case .Version.Revision.ToString()
                                 Case "2222A"
                                     OSVer = "Windows 98 Second Edition"
                                 Case Else
@@ -152,9 +149,8 @@ Public Class Form8
 
 
         Dim Cls As New ManagementClass("Win32_OperatingSystem")
-        Dim Query As ManagementObjectCollection = Cls.GetInstances
         Dim Obj As ManagementObject
-        For Each Obj In Query
+        For Each Obj In Cls.GetInstances
             ' WMI reports these memory sizes in kilobytes, so dividing by 1024 gives MB, for
             ' example 8388608 KB shows as "8,192.0MB".
             TextBoxMachS15.Text = Format(Val(Obj.Item("FreePhysicalMemory").ToString) / 1024, "#,0.0") & "MB" & "(" & Format(Val(Obj.Item("TotalVisibleMemorySize").ToString) / 1024, "#,0.0") & "MB)"
