@@ -372,7 +372,6 @@ Partial Public Class Form4
         ' The image to save is whatever bitmap the capture left on the clipboard. If there is
         ' none, no dialog is shown and only the redraw below runs.
         SendToClipBoard()
-        Dim AND1 As Integer
         If Clipboard.ContainsData(DataFormats.Bitmap) Then
             PictureBox1.Image = Clipboard.GetDataObject.GetData(System.Windows.Forms.DataFormats.Bitmap)
             PictureBox1.Refresh()
@@ -384,11 +383,10 @@ Partial Public Class Form4
             SFD.OverwritePrompt = False
             If SFD.ShowDialog = DialogResult.OK Then
                 If Dir(SFD.FileName) <> "" Then
-                    AND1 = MsgBox(SFD.FileName + "はすでに存在しています。" + Chr(13) + Chr(10) + "既存のファイルに上書き保存しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question)
                     ' Answering No leaves through Exit Sub, so the steps from PictureBox1.Image =
                     ' BackgroundImage onward do not run and the captured image stays in
                     ' PictureBox1.
-                    If AND1 = DialogResult.Yes Then
+                    If MsgBox(SFD.FileName + "はすでに存在しています。" + Chr(13) + Chr(10) + "既存のファイルに上書き保存しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                         Kill(SFD.FileName)
                     Else
                         Exit Sub

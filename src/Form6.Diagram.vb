@@ -607,18 +607,12 @@ Partial Public Class Form6
             ' on the horizontal; for a negative T its top is one text height below.
             If T > 0 Then
                 Dim W0016 As String = "δ"
-                Dim XYP0016(1) As Integer
-                XYP0016(0) = LXXX4P0017 - XSCAL * 2 * Math.Cos(Math.PI * (180 - T / 2) / 180)
-                XYP0016(1) = LYYY4P0017 + YSCAL * 2 * Math.Sin(Math.PI * (180 - T / 2) / 180)
                 .DrawString(W0016, FONTPG, Brushes.Black, LXXX4P0017 - XSCAL * 2 - .MeasureString(W0016, FONTPG).Width, LYYY4P0017 - .MeasureString(W0016, FONTPG).Height)
 
             End If
 
             If T < 0 Then
                 Dim W0016 As String = "δ"
-                Dim XYP0016(1) As Integer
-                XYP0016(0) = LXXX4P0017 - XSCAL * 2 * Math.Cos(Math.PI * (180 - T / 2) / 180)
-                XYP0016(1) = LYYY4P0017 + YSCAL * 2 * Math.Sin(Math.PI * (180 - T / 2) / 180)
                 .DrawString(W0016, FONTPG, Brushes.Black, LXXX4P0017 - XSCAL * 2 - .MeasureString(W0016, FONTPG).Width, LYYY4P0017 + .MeasureString(W0016, FONTPG).Height)
 
             End If
@@ -679,7 +673,7 @@ Partial Public Class Form6
             Dim W0022 As String = "δ=" & Format(T, "##0.##0") & "度"
             Dim XYP0022(1) As Integer
             XYP0022(0) = E_(0) * (SCAL + SCALPLUS) + XXX
-            XYP0022(1) = Y_(50) * (SCAL + SCALPLUS) + YYY - .MeasureString(W0019, FONTPG).Height * 1
+            XYP0022(1) = Y_(50) * (SCAL + SCALPLUS) + YYY - .MeasureString(W0019, FONTPG).Height
             .DrawString(W0022, FONTPG, Brushes.Black, XYP0022(0), XYP0022(1), stringFormat03)
 
         End With

@@ -20,7 +20,6 @@ Partial Public Class Form6
     ''' from the finished string PP1, so they follow the chosen number format.
     ''' </summary>
     Private Sub PageNomber(ByVal PN As Graphics)
-        Dim PN1 As Graphics = PN                            '引数 PN > PN1  変数の定義
         Dim PP(9) As Integer                    '印刷開始座標  PP を定義する。
         Dim PP1 As String = ""                  'PP1:"No. Xx/TT"を定義 PP1 = ""にする.
         '-------------------------------------------------------------------------------------
@@ -58,23 +57,23 @@ Partial Public Class Form6
                         Case "XX/TT"
                             PP1 = BPNON & "/" & BPNOM
                     End Select
-                    PN1.DrawString(PP1, FONTB, Brushes.Black, PP(0), PP(1), stringFormat02)
+                    PN.DrawString(PP1, FONTB, Brushes.Black, PP(0), PP(1), stringFormat02)
                     If CheckBoxBU.Checked = True Then
                         ' The underline runs from PP(0) minus the text width to PP(0). It lines up
                         ' with the text only when stringFormat02 ends the text at the anchor.
-                        PN1.DrawLine(Pens.Black, PP(0) - PN1.MeasureString(PP1, FONTB).Width,
-                                                 PP(1) + PN1.MeasureString(PP1, FONTB).Height,
+                        PN.DrawLine(Pens.Black, PP(0) - PN.MeasureString(PP1, FONTB).Width,
+                                                 PP(1) + PN.MeasureString(PP1, FONTB).Height,
                                                  PP(0),
-                                                 PP(1) + PN1.MeasureString(PP1, FONTB).Height)
+                                                 PP(1) + PN.MeasureString(PP1, FONTB).Height)
                     End If
                     If CheckBoxBB.Checked = True Then
                         ' With -1 on the position and +1 on the size, the box starts one unit left
                         ' of and above the text. Its right edge lands exactly on the anchor (x - w
                         ' - 1 + w + 1 = x), and its bottom lands on the underline's y.
-                        PN1.DrawRectangle(Pens.Black, PP(0) - PN1.MeasureString(PP1, FONTB).Width - 1,
+                        PN.DrawRectangle(Pens.Black, PP(0) - PN.MeasureString(PP1, FONTB).Width - 1,
                                                       PP(1) - 1,
-                                                      PN1.MeasureString(PP1, FONTB).Width + 1,
-                                                      PN1.MeasureString(PP1, FONTB).Height + 1)
+                                                      PN.MeasureString(PP1, FONTB).Width + 1,
+                                                      PN.MeasureString(PP1, FONTB).Height + 1)
                     End If
                     '---------------------------------------------------------------------------------
                 Case "右上"
@@ -89,20 +88,20 @@ Partial Public Class Form6
                         Case "XX/TT"
                             PP1 = BPNON & "/" & BPNOM
                     End Select
-                    PN1.DrawString(PP1, FONTB, Brushes.Black, PP(2), PP(3), stringFormat02)
+                    PN.DrawString(PP1, FONTB, Brushes.Black, PP(2), PP(3), stringFormat02)
                     If CheckBoxBU.Checked = True Then
 
-                        PN1.DrawLine(Pens.Black, PP(2) - PN1.MeasureString(PP1, FONTB).Width,
-                                                 PP(3) + PN1.MeasureString(PP1, FONTB).Height,
+                        PN.DrawLine(Pens.Black, PP(2) - PN.MeasureString(PP1, FONTB).Width,
+                                                 PP(3) + PN.MeasureString(PP1, FONTB).Height,
                                                  PP(2),
-                                                 PP(3) + PN1.MeasureString(PP1, FONTB).Height)
+                                                 PP(3) + PN.MeasureString(PP1, FONTB).Height)
                     End If
                     If CheckBoxBB.Checked = True Then
 
-                        PN1.DrawRectangle(Pens.Black, PP(2) - PN1.MeasureString(PP1, FONTB).Width - 1,
+                        PN.DrawRectangle(Pens.Black, PP(2) - PN.MeasureString(PP1, FONTB).Width - 1,
                                                       PP(3) - 1,
-                                                      PN1.MeasureString(PP1, FONTB).Width + 1,
-                                                      PN1.MeasureString(PP1, FONTB).Height + 1)
+                                                      PN.MeasureString(PP1, FONTB).Width + 1,
+                                                      PN.MeasureString(PP1, FONTB).Height + 1)
                     End If
                     '---------------------------------------------------------------------------------
                 Case "左上"
@@ -119,18 +118,18 @@ Partial Public Class Form6
                         Case "XX/TT"
                             PP1 = BPNON & "/" & BPNOM
                     End Select
-                    PN1.DrawString(PP1, FONTB, Brushes.Black, PP(4), PP(5), stringFormat03)
+                    PN.DrawString(PP1, FONTB, Brushes.Black, PP(4), PP(5), stringFormat03)
                     If CheckBoxBU.Checked = True Then
-                        PN1.DrawLine(Pens.Black, PP(4),
-                                                 PP(5) + PN1.MeasureString(PP1, FONTB).Height,
-                                                 PP(4) + PN1.MeasureString(PP1, FONTB).Width,
-                                                 PP(5) + PN1.MeasureString(PP1, FONTB).Height)
+                        PN.DrawLine(Pens.Black, PP(4),
+                                                 PP(5) + PN.MeasureString(PP1, FONTB).Height,
+                                                 PP(4) + PN.MeasureString(PP1, FONTB).Width,
+                                                 PP(5) + PN.MeasureString(PP1, FONTB).Height)
                     End If
                     If CheckBoxBB.Checked = True Then
-                        PN1.DrawRectangle(Pens.Black, PP(4) - 1,
+                        PN.DrawRectangle(Pens.Black, PP(4) - 1,
                                                       PP(5) - 1,
-                                                      PN1.MeasureString(PP1, FONTB).Width + 1,
-                                                      PN1.MeasureString(PP1, FONTB).Height + 1)
+                                                      PN.MeasureString(PP1, FONTB).Width + 1,
+                                                      PN.MeasureString(PP1, FONTB).Height + 1)
                     End If
                     '---------------------------------------------------------------------------------
                 Case "右下"
@@ -148,19 +147,19 @@ Partial Public Class Form6
                         Case "XX/TT"
                             PP1 = BPNON & "/" & BPNOM
                     End Select
-                    PN1.DrawString(PP1, FONTB, Brushes.Black, PP(6), PP(7), stringFormat02)
+                    PN.DrawString(PP1, FONTB, Brushes.Black, PP(6), PP(7), stringFormat02)
 
                     If CheckBoxBU.Checked = True Then
-                        PN1.DrawLine(Pens.Black, PP(6) - PN1.MeasureString(PP1, FONTB).Width,
-                                                 PP(7) + PN1.MeasureString(PP1, FONTB).Height,
+                        PN.DrawLine(Pens.Black, PP(6) - PN.MeasureString(PP1, FONTB).Width,
+                                                 PP(7) + PN.MeasureString(PP1, FONTB).Height,
                                                  PP(6),
-                                                 PP(7) + PN1.MeasureString(PP1, FONTB).Height)
+                                                 PP(7) + PN.MeasureString(PP1, FONTB).Height)
                     End If
                     If CheckBoxBB.Checked = True Then
-                        PN1.DrawRectangle(Pens.Black, PP(6) - PN1.MeasureString(PP1, FONTB).Width - 1,
+                        PN.DrawRectangle(Pens.Black, PP(6) - PN.MeasureString(PP1, FONTB).Width - 1,
                                                       PP(7) - 1,
-                                                      PN1.MeasureString(PP1, FONTB).Width + 1,
-                                                      PN1.MeasureString(PP1, FONTB).Height + 1)
+                                                      PN.MeasureString(PP1, FONTB).Width + 1,
+                                                      PN.MeasureString(PP1, FONTB).Height + 1)
                     End If
                     '---------------------------------------------------------------------------------
                 Case "左下"
@@ -175,32 +174,28 @@ Partial Public Class Form6
                         Case "XX/TT"
                             PP1 = BPNON & "/" & BPNOM
                     End Select
-                    PN1.DrawString(PP1, FONTB, Brushes.Black, PP(8), PP(9), stringFormat03)
+                    PN.DrawString(PP1, FONTB, Brushes.Black, PP(8), PP(9), stringFormat03)
                     If CheckBoxBU.Checked = True Then
-                        PN1.DrawLine(Pens.Black, PP(8),
-                                                 PP(9) + PN1.MeasureString(PP1, FONTB).Height,
-                                                 PP(8) + PN1.MeasureString(PP1, FONTB).Width,
-                                                 PP(9) + PN1.MeasureString(PP1, FONTB).Height)
+                        PN.DrawLine(Pens.Black, PP(8),
+                                                 PP(9) + PN.MeasureString(PP1, FONTB).Height,
+                                                 PP(8) + PN.MeasureString(PP1, FONTB).Width,
+                                                 PP(9) + PN.MeasureString(PP1, FONTB).Height)
                     End If
                     If CheckBoxBB.Checked = True Then
-                        PN1.DrawRectangle(Pens.Black, PP(8) - 1,
+                        PN.DrawRectangle(Pens.Black, PP(8) - 1,
                                                       PP(9) - 1,
-                                                      PN1.MeasureString(PP1, FONTB).Width + 1,
-                                                      PN1.MeasureString(PP1, FONTB).Height + 1)
+                                                      PN.MeasureString(PP1, FONTB).Width + 1,
+                                                      PN.MeasureString(PP1, FONTB).Height + 1)
                     End If
                     '---------------------------------------------------------------------------------
             End Select
         End If
-        ' This only clears the local reference. The Graphics object belongs to the caller and is
-        ' not disposed here.
-        PN1 = Nothing
     End Sub
     '***************************************************************************************************************************************************************************
     '***************************************************************************************************************************************************************************
     Private Sub PageFootor(ByVal PF As Graphics)
         ' Draws the free footer text from TextBoxC under the frame, in FONTC. An empty selection
         ' is treated as "中央". Unknown text draws nothing.
-        Dim PF1 As Graphics = PF
         Dim PP(9) As Integer
         Dim PP1 As String = ""
         '-------------------------------------------------------------------------------------
@@ -224,20 +219,20 @@ Partial Public Class Form6
                     ' The footer baseline sits 10 below the frame bottom. A positive CYYY moves it
                     ' up toward the frame.
                     PP(1) = YYTOP + YYHEIGHT + 10 - CYYY
-                    PF1.DrawString(PP1, FONTC, Brushes.Black, PP(0), PP(1), stringFormat01)
+                    PF.DrawString(PP1, FONTC, Brushes.Black, PP(0), PP(1), stringFormat01)
                     If CheckBoxCU.Checked = True Then
                         ' The line spans half the text width on each side of PP(0), which assumes
                         ' stringFormat01 centres the text on that point.
-                        PF1.DrawLine(Pens.Black, PP(0) - PF1.MeasureString(PP1, FONTC).Width / 2,
-                                                 PP(1) + PF1.MeasureString(PP1, FONTC).Height,
-                                                 PP(0) + PF1.MeasureString(PP1, FONTC).Width / 2,
-                                                 PP(1) + PF1.MeasureString(PP1, FONTC).Height)
+                        PF.DrawLine(Pens.Black, PP(0) - PF.MeasureString(PP1, FONTC).Width / 2,
+                                                 PP(1) + PF.MeasureString(PP1, FONTC).Height,
+                                                 PP(0) + PF.MeasureString(PP1, FONTC).Width / 2,
+                                                 PP(1) + PF.MeasureString(PP1, FONTC).Height)
                     End If
                     If CheckBoxCB.Checked = True Then
-                        PF1.DrawRectangle(Pens.Black, PP(0) - PF1.MeasureString(PP1, FONTC).Width / 2 - 1,
+                        PF.DrawRectangle(Pens.Black, PP(0) - PF.MeasureString(PP1, FONTC).Width / 2 - 1,
                                                       PP(1) - 1,
-                                                      PF1.MeasureString(PP1, FONTC).Width + 1,
-                                                      PF1.MeasureString(PP1, FONTC).Height + 1)
+                                                      PF.MeasureString(PP1, FONTC).Width + 1,
+                                                      PF.MeasureString(PP1, FONTC).Height + 1)
                     End If
                     '-------------------------------------------------------------------------------------
                 Case "右端"
@@ -246,59 +241,58 @@ Partial Public Class Form6
                     ' Right-end footer uses the same anchor rule as the right-hand page number:
                     ' PAPERSIZEWIDTH - XXBOTTOM, and a positive offset moves it inward.
                     PP(3) = YYTOP + YYHEIGHT + 10 - CYYY
-                    PF1.DrawString(PP1, FONTC, Brushes.Black, PP(2), PP(3), stringFormat02)
+                    PF.DrawString(PP1, FONTC, Brushes.Black, PP(2), PP(3), stringFormat02)
                     If CheckBoxCU.Checked = True Then
-                        PF1.DrawLine(Pens.Black, PP(2) - PF1.MeasureString(PP1, FONTC).Width,
-                                                 PP(3) + PF1.MeasureString(PP1, FONTC).Height,
+                        PF.DrawLine(Pens.Black, PP(2) - PF.MeasureString(PP1, FONTC).Width,
+                                                 PP(3) + PF.MeasureString(PP1, FONTC).Height,
                                                  PP(2),
-                                                 PP(3) + PF1.MeasureString(PP1, FONTC).Height)
+                                                 PP(3) + PF.MeasureString(PP1, FONTC).Height)
                     End If
                     If CheckBoxCB.Checked = True Then
-                        PF1.DrawRectangle(Pens.Black, PP(2) - PF1.MeasureString(PP1, FONTC).Width - 1,
+                        PF.DrawRectangle(Pens.Black, PP(2) - PF.MeasureString(PP1, FONTC).Width - 1,
                                                       PP(3) - 1,
-                                                      PF1.MeasureString(PP1, FONTC).Width + 1,
-                                                      PF1.MeasureString(PP1, FONTC).Height + 1)
+                                                      PF.MeasureString(PP1, FONTC).Width + 1,
+                                                      PF.MeasureString(PP1, FONTC).Height + 1)
                     End If
                     '-------------------------------------------------------------------------------------
                 Case "中央"
                     '中央
                     PP(4) = (PAPERSIZEWIDTH / 2) + CXXX
                     PP(5) = YYTOP + YYHEIGHT + 10 - CYYY
-                    PF1.DrawString(PP1, FONTC, Brushes.Black, PP(4), PP(5), stringFormat01)
+                    PF.DrawString(PP1, FONTC, Brushes.Black, PP(4), PP(5), stringFormat01)
                     If CheckBoxCU.Checked = True Then
-                        PF1.DrawLine(Pens.Black, PP(4) - PF1.MeasureString(PP1, FONTC).Width / 2,
-                                                 PP(5) + PF1.MeasureString(PP1, FONTC).Height,
-                                                 PP(4) + PF1.MeasureString(PP1, FONTC).Width / 2,
-                                                 PP(5) + PF1.MeasureString(PP1, FONTC).Height)
+                        PF.DrawLine(Pens.Black, PP(4) - PF.MeasureString(PP1, FONTC).Width / 2,
+                                                 PP(5) + PF.MeasureString(PP1, FONTC).Height,
+                                                 PP(4) + PF.MeasureString(PP1, FONTC).Width / 2,
+                                                 PP(5) + PF.MeasureString(PP1, FONTC).Height)
                     End If
                     If CheckBoxCB.Checked = True Then
-                        PF1.DrawRectangle(Pens.Black, PP(4) - PF1.MeasureString(PP1, FONTC).Width / 2 - 1,
+                        PF.DrawRectangle(Pens.Black, PP(4) - PF.MeasureString(PP1, FONTC).Width / 2 - 1,
                                                       PP(5) - 1,
-                                                      PF1.MeasureString(PP1, FONTC).Width + 1,
-                                                      PF1.MeasureString(PP1, FONTC).Height + 1)
+                                                      PF.MeasureString(PP1, FONTC).Width + 1,
+                                                      PF.MeasureString(PP1, FONTC).Height + 1)
                     End If
                     '-------------------------------------------------------------------------------------
                 Case "左端"
                     '左端
                     PP(6) = XXTOP + CXXX
                     PP(7) = YYTOP + YYHEIGHT + 10 - CYYY
-                    PF1.DrawString(PP1, FONTC, Brushes.Black, PP(6), PP(7), stringFormat03)
+                    PF.DrawString(PP1, FONTC, Brushes.Black, PP(6), PP(7), stringFormat03)
                     If CheckBoxCU.Checked = True Then
-                        PF1.DrawLine(Pens.Black, PP(6),
-                                                 PP(7) + PF1.MeasureString(PP1, FONTC).Height,
-                                                 PP(6) + PF1.MeasureString(PP1, FONTC).Width,
-                                                 PP(7) + PF1.MeasureString(PP1, FONTC).Height)
+                        PF.DrawLine(Pens.Black, PP(6),
+                                                 PP(7) + PF.MeasureString(PP1, FONTC).Height,
+                                                 PP(6) + PF.MeasureString(PP1, FONTC).Width,
+                                                 PP(7) + PF.MeasureString(PP1, FONTC).Height)
                     End If
                     If CheckBoxCB.Checked = True Then
-                        PF1.DrawRectangle(Pens.Black, PP(6) - 1,
+                        PF.DrawRectangle(Pens.Black, PP(6) - 1,
                                                       PP(7) - 1,
-                                                      PF1.MeasureString(PP1, FONTC).Width + 1,
-                                                      PF1.MeasureString(PP1, FONTC).Height + 1)
+                                                      PF.MeasureString(PP1, FONTC).Width + 1,
+                                                      PF.MeasureString(PP1, FONTC).Height + 1)
                     End If
                     '-------------------------------------------------------------------------------------
             End Select
         End If
-        PF1 = Nothing
     End Sub
     '***************************************************************************************************************************************************************************
     '***************************************************************************************************************************************************************************
@@ -306,17 +300,14 @@ Partial Public Class Form6
         ' Draws the print frame. Its right edge is at XXTOP + XXWIDTH and its bottom at YYTOP +
         ' YYHEIGHT, and the page-number and footer positions are measured from those edges.
         ToolTipSetUp001()
-        Dim SHIKIKU As Graphics = PA
         '枠を作る
-        SHIKIKU.DrawRectangle(Pens.Black, XXTOP, YYTOP, XXWIDTH, YYHEIGHT)
-        SHIKIKU = Nothing
+        PA.DrawRectangle(Pens.Black, XXTOP, YYTOP, XXWIDTH, YYHEIGHT)
     End Sub
     '***************************************************************************************************************************************************************************
     '***************************************************************************************************************************************************************************
     Private Sub GridLine(ByVal GL As Graphics)
         ' Sizes the text grid from the frame and the current font. GP is configured here but not
         ' drawn with.
-        Dim GL1 As Graphics = GL
         Dim GP As New Pen(Color.Black)
         GP.Width = 0.2 '単位:mm
         GP.DashStyle = Drawing2D.DashStyle.Dot
@@ -329,12 +320,11 @@ Partial Public Class Form6
         NYYA = Format((XXWIDTH / NYYB), "##0")
         ' The row height is the measured height of a sample string in FONTAP, so changing FONTAP
         ' changes the number of rows.
-        NXXB = Format(GL1.MeasureString("対数らせんの計算", FONTAP).Height, "##0")
+        NXXB = Format(GL.MeasureString("対数らせんの計算", FONTAP).Height, "##0")
         ' Number of rows that fit in the frame height, for example 900 / 18 = 50.
         NXXA = Format((YYHEIGHT / NXXB), "##0")
 
 
-        GL1 = Nothing
         GP.Dispose()
         ' The offset used to centre a 32-column line inside NYYA columns. The division is
         ' floating, so for NYYA 35 the result is (35 - 32) / 2 * 20 = 30, and for NYYA 33 it is

@@ -418,7 +418,7 @@ Partial Public Class Form6
         If CheckBox1.Checked Then
             NextPage = True
             BPNOM = 3
-            NumericUpDown1.Maximum = 3
+            NumericUpDown1.Maximum = BPNOM
             NumericUpDownUpM.Value = 20
             NumericUpDownBottomM.Value = 20
             NumericUpDownLeftM.Value = 20
@@ -434,7 +434,7 @@ Partial Public Class Form6
             BPNOM = 2
             ' The shown page is lowered first so it never sits above the new maximum.
             If NumericUpDown1.Value = 3 Then NumericUpDown1.Value = 2
-            NumericUpDown1.Maximum = 2
+            NumericUpDown1.Maximum = BPNOM
             NumericUpDownUpM.Value = 0
             NumericUpDownBottomM.Value = 0
             NumericUpDownLeftM.Value = 60

@@ -405,7 +405,7 @@ Partial Public Class Form6
                     Case "左上"
                         ' Left corners start at XXTOP plus the offset. The underline and box
                         ' extend rightward from there.
-                        XXXX(4) = CInt(XXTOP + AXXX)
+                        XXXX(4) = XXTOP + AXXX
                         XXXX(5) = CInt(YYTOP - (.MeasureString(CType(DateTimePickerA.Value, String), FONTA).Height * 3) + AYYY)
                         If ComboBoxA1.Text = "" Then
                             strtemp01 = Format$(DateTimePickerA.Value, "yyyy年M月d日")
@@ -443,7 +443,7 @@ Partial Public Class Form6
                             .DrawRectangle(Pens.Black, XXXX(6) - .MeasureString(strtemp01, FONTA).Width - 1, CSng(XXXX(7) - 1), .MeasureString(strtemp01, FONTA).Width + 1, .MeasureString(strtemp01, FONTA).Height + 1)
                         End If
                     Case "左下"
-                        XXXX(8) = CInt(XXTOP + AXXX)
+                        XXXX(8) = XXTOP + AXXX
                         XXXX(9) = CInt(YYTOP + YYHEIGHT + (.MeasureString(CType(DateTimePickerA.Value, String), FONTA).Height * 3) - AYYY)
                         If ComboBoxA1.Text = "" Then
                             strtemp01 = Format$(DateTimePickerA.Value, "yyyy年M月d日")

@@ -272,7 +272,7 @@ Public Class Form7
         '【TextBox_Reload】
 
         '数値(D)に　0.000を設定
-        TextBox001.Text() = CStr("0.000")
+        TextBox001.Text() = "0.000"
         ' Every step change runs this, so a value typed but not entered with Input is lost on Back
         ' or Next.
         TextBox001.Focus()
