@@ -4,9 +4,6 @@ Imports Microsoft.Office.Interop 'ExcelVBAの参照設定でMicrosoft Excel 11.0
 Partial Public Class Form4
     Inherits System.Windows.Forms.Form
 
-#Region " Windows フォーム デザイナで生成されたコード "
-
-#End Region
 #Region "Graphic"
 #Region "スケーリング"
     ''' <summary>
@@ -16,9 +13,6 @@ Partial Public Class Form4
         G.ResetTransform()
         G.ScaleTransform(XSCALEX, YSCALEY)
     End Sub
-#End Region
-
-#Region "クリップボード処理"
 #End Region
 
     Private Sub GraphicRedraw()

@@ -1,4 +1,4 @@
-Imports Microsoft.VisualBasic.FileIO   'shface.dll'
+Imports Microsoft.VisualBasic.FileIO   'Microsoft.VisualBasic.dll'
 Imports System.Drawing      ' Fonts, Drawing2D
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Text

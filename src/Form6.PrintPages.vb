@@ -3,7 +3,7 @@ Imports System.IO, System.Text, System.Globalization
 Partial Public Class Form6
     Inherits System.Windows.Forms.Form
 
-#Region "  IP new for Print A"
+#Region "  Print A"
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         ' This setup, down to the margin values, is repeated in all three PrintPage handlers, so a
@@ -192,7 +192,7 @@ Partial Public Class Form6
 
 #End Region
 
-#Region "  IP new for Print B"
+#Region "  Print B"
 
     Private Sub PrintDocument2_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
         PrintDocument2.DefaultPageSettings = PPrintSetting
@@ -302,7 +302,7 @@ Partial Public Class Form6
 
 #End Region
 
-#Region "  IP new for Print C"
+#Region "  Print C"
 
     Private Sub PrintDocument3_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument3.PrintPage
         ' No handler sets HasMorePages, so each PrintDocument prints a single page. When NextPage

@@ -3,12 +3,6 @@ Imports System.IO
 Partial Public Class Form6
     Inherits System.Windows.Forms.Form
 
-#Region "PrintDeclearations.vb"
-
-#Region "グローバル宣言"
-
-#End Region
-
 #Region "プリント設定＆セーブボタンクリック"
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         ' The page is set up only once a print graphic has been configured. Otherwise a warning is
@@ -463,8 +457,6 @@ Partial Public Class Form6
             End If
         End With
     End Sub
-#End Region
-
 #End Region
 
 End Class

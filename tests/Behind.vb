@@ -4,7 +4,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Test helpers: opens the program's forms behind the licence check, and answers the modal
-''' windows (message boxes, dialogs, the program's own forms) that come up on a job's path.
+''' windows (message boxes, dialogs, the program's own forms) that come up while a test drives the program.
 ''' </summary>
 Friend Module Behind
     ''' <summary>The text of every message box shown since the last Answer call.</summary>
